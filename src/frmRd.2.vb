@@ -1,0 +1,5 @@
+Partial Public Class frmRd
+
+    Inherits System.Windows.Forms.Form
+
+End Class

@@ -1,0 +1,56 @@
+Partial Class frmSDOF
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents PasteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ClearAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnRunSDOF As System.Windows.Forms.Button
+    Friend WithEvents btnCheckHystereticModel As System.Windows.Forms.Button
+    Friend WithEvents panelBuiltInStructure As System.Windows.Forms.Panel
+    Friend WithEvents btnGenerateRd As System.Windows.Forms.Button
+    Friend WithEvents imgMain As System.Windows.Forms.ImageList
+    Friend WithEvents lstRd As System.Windows.Forms.ListBox
+    Friend WithEvents NewToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OpenToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveAsToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents HelpToolStripButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ViewHelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReportABugToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DonateToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CheckForUpdatesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutRCBlastToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tslblStatus As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents tsProgress As System.Windows.Forms.ToolStripProgressBar
+    Friend WithEvents My_SDOFBgWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents RunSDOFToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SDOFStopToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents btnStopSDOF As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents tsDonate As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NaviGroup7 As Guifreaks.Navisuite.NaviGroup
+    Friend WithEvents btnRunPI As System.Windows.Forms.Button
+    Friend WithEvents My_PIBgWorker As System.ComponentModel.BackgroundWorker
+    Friend WithEvents btnStopPI As System.Windows.Forms.Button
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents grdPI As System.Windows.Forms.DataGridView
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ToolStripButton7 As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents RunPIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StopPIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents imgToolBar As System.Windows.Forms.ImageList
+End Class
