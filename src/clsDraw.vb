@@ -42,8 +42,8 @@
         '#############################################################################
         Pen = New Drawing.Pen(System.Drawing.Color.Black, 0.75)
         Pen.DashStyle = System.Drawing.Drawing2D.DashStyle.Dot
-        myGraphics.DrawLine(Pen, 0, y0, panel.Width, y0)
-        myGraphics.DrawLine(Pen, x0, 0, x0, panel.Height)
+        myGraphics.DrawLine(Pen, 0, CSng(y0), panel.Width, CSng(y0))
+        myGraphics.DrawLine(Pen, CSng(x0), 0, CSng(x0), panel.Height)
 
         ' Axis labels sit just inside the right end of the x axis and at the top of the y axis,
         ' offset by 1.1 times the text size.
@@ -174,8 +174,8 @@
         '#############################################################################
         Pen = New Drawing.Pen(System.Drawing.Color.Black, 0.75)
         Pen.DashStyle = System.Drawing.Drawing2D.DashStyle.Dot
-        myGraphics.DrawLine(Pen, 0, y0, panel.Width, y0)
-        myGraphics.DrawLine(Pen, x0, 0, x0, panel.Height)
+        myGraphics.DrawLine(Pen, 0, CSng(y0), panel.Width, CSng(y0))
+        myGraphics.DrawLine(Pen, CSng(x0), 0, CSng(x0), panel.Height)
 
         myDx = myGraphics.MeasureString("x", New System.Drawing.Font("System", 15)).Width
         myDy = myGraphics.MeasureString("x", New System.Drawing.Font("System", 15)).Height
@@ -257,8 +257,8 @@
         '#############################################################################
         Pen = New Drawing.Pen(System.Drawing.Color.Black, 0.75)
         Pen.DashStyle = System.Drawing.Drawing2D.DashStyle.Dot
-        myGraphics.DrawLine(Pen, 0, y0, panel.Width, y0)
-        myGraphics.DrawLine(Pen, x0, 0, x0, panel.Height)
+        myGraphics.DrawLine(Pen, 0, CSng(y0), panel.Width, CSng(y0))
+        myGraphics.DrawLine(Pen, CSng(x0), 0, CSng(x0), panel.Height)
 
         myDx = myGraphics.MeasureString("x", New System.Drawing.Font("System", 15)).Width
         myDy = myGraphics.MeasureString("x", New System.Drawing.Font("System", 15)).Height

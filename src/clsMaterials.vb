@@ -128,4 +128,12 @@
         End Set
     End Property
 
+    Public Enum Concrete_type
+        Hognestad = 1
+        Popovics = 2
+    End Enum
+    Public Enum Reinforcing_steel_type
+        strain_hardening = 1
+        bar_buckling = 2
+    End Enum
 End Class

@@ -267,10 +267,9 @@ Public Class clsSDOF
                 Exit Sub
             End If
 
-            If Not PI And production > 0 And production \ 1000 = 0 Then
-                ' Progress is logarithmic in step count. MaxTime 200 and TimeStep 0.1 give 2000
-                ' steps, and step 45 reports ln 45 / ln 2000 ≈ 50%. production > 0 keeps Log away
-                ' from zero.
+            If Not PI And production > 0 And production Mod 1000 = 0 Then
+                ' Progress is logarithmic in step count, reported every 1000 steps. MaxTime 200 and
+                ' TimeStep 0.01 give 20000 steps, and step 1000 reports ln 1000 / ln 20000 ≈ 70%.
                 bgworker.ReportProgress(CInt((Math.Log(production) / Math.Log(Properties.MaxTime / Properties.TimeStep)) * 100))
             End If
             production = production + 1
@@ -617,4 +616,7 @@ Public Class clsSDOFProperties
     End Function
 
     Public Event PropertyChanged As PropertyChangedEventHandler Implements INotifyPropertyChanged.PropertyChanged
+    Public Enum PressureType
+        Pr_10Pso = 4
+    End Enum
 End Class

@@ -57,4 +57,13 @@
         Public ConfinedDepth As Double
     End Class
 
+    Public Enum enumSectionType
+        None = 0
+        Circular = 1
+        Rectangular = 2
+    End Enum
+    Public Enum SectionTypes
+        CircularXS = 1
+        RectangularXS = 2
+    End Enum
 End Class

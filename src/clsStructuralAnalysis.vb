@@ -275,4 +275,19 @@
         End Set
     End Property
 
+    Public Enum enumAnalysisType
+        CircularSection = 0
+        MultipleAxialLoads = 1
+        VariableAxialLoad = 2
+        FRP_Debonding = 3
+        ConcentricallyBraced = 4
+    End Enum
+    Public Enum enumSupportType
+        PinnedPinned = 1
+        PartialRotationalFixity = 2
+    End Enum
+    Public Enum enumLoadType
+        P_delta = 1
+        P_small_delta = 2
+    End Enum
 End Class

@@ -116,6 +116,8 @@ Partial Public Class frmSDOF
                         Text = "RCBlast - " & objStructure.FileName.ToString
                         formatter.Serialize(stream, objStructure)
                         stream.Close()
+                    Else
+                        e.Cancel = True
                     End If
                     fd.Dispose()
                     fd = Nothing
@@ -293,6 +295,7 @@ ELimit2:
             'ensure built-in resistance is actually selected
             If lstRd.SelectedIndex = -1 Then
                 MessageBox.Show("Please select a resistance curve.", "Errors detected in SDOF input data", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Return
             Else
                 'now the properties are set
                 If lstRd.SelectedIndex > -1 Then

@@ -56,6 +56,7 @@ Partial Class frmSDOF
     Friend WithEvents txtAuthor As System.Windows.Forms.TextBox
     Friend WithEvents ContactMeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents VisitSelvetixcomToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VisitEricwellerexcomToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton

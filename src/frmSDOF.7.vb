@@ -217,7 +217,7 @@ Partial Public Class frmSDOF
         Process.Start("http://www.producthome.example/")
     End Sub
 
-    Private Sub VisitSelvetixcomToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VisitSelvetixcomToolStripMenuItem.Click
+    Private Sub VisitSelvetixcomToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VisitEricwellerexcomToolStripMenuItem.Click
         tspMain.Focus()
         Process.Start("http://www.blastdev.example/")
     End Sub

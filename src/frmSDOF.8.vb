@@ -68,5 +68,5 @@ Partial Public Class frmSDOF
         ValidateFormOptions()
     End Sub
 
-    Public Delegate Sub SetLabelText_Delegate(ByVal OK As Label, ByVal text As String)
+    Public Delegate Sub SetLabelText_Delegate(ByVal OK As System.Windows.Forms.Label, ByVal text As String)
 End Class

@@ -73,8 +73,8 @@ skip:
                 r = r + 1
             Next
 
-            'get rid of empty dv row... because the clipboard probably adds an extra one
-            dgv.Rows.RemoveAt(dgv.Rows.Count - 2)
+            'get rid of the empty dv row that a trailing newline on the clipboard adds
+            If lines(lines.Length - 1).Trim = "" Then dgv.Rows.RemoveAt(dgv.Rows.Count - 2)
 
             If bolWarn = True Then MsgBox("Data contains too many columns. Pasted results may have errors.", MsgBoxStyle.Critical, "Check copied data")
 

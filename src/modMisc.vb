@@ -31,6 +31,7 @@ Public Module modMisc
     ''' <param name="currentEnum">Enumeration type to pass into function</param>
     ''' <returns>Description attribute string result</returns>
     ''' <remarks></remarks>
+    <System.Runtime.CompilerServices.Extension()> _
     Public Function GetDescription(currentEnum As [Enum]) As String
 
         ' The enum member is looked up by its name, so the value must be a single named member. An
@@ -151,11 +152,10 @@ Public Module modMisc
     ''' 3 - error icon
     ''' </remarks>
     Public Sub DisplayToolTip(ByRef sender As Object, ByVal title As String, ByVal message As String, ByVal icon As Integer)
-        ' sender must expose a Handle. Its parent window comes from GetParent and is passed as the
-        ' balloon's parent. The handles are narrowed to Int32 to match the Integer parameters in
-        ' the DLL declaration.
-        Dim hwnd As IntPtr = sender.handle
-        Dim x As Integer = XBalloonMsgShow(title, message, sender.Handle.ToInt32(), GetParent(sender.Handle.ToInt32()), 0, 3, 1, 0, 0, 0)
+        ' sender must be a Control; the balloon shows below it for three seconds. The icon numbers
+        ' are those of ToolTipIcon.
+        Dim tip As New ToolTip With {.IsBalloon = True, .ToolTipTitle = title, .ToolTipIcon = CType(icon, ToolTipIcon)}
+        tip.Show(message, sender, 0, sender.Height, 3000)
     End Sub
     ''' <summary>
     ''' The DLL path starts with a backslash, so it resolves from the root of the current drive; if
@@ -1420,4 +1420,29 @@ Public Module modMisc
 
     End Function
 
+    Public Enum Rd_Types
+        CustomRd = 0
+        BuiltInRd = 1
+    End Enum
+    Public Enum Pr_Types
+        Triangular = 0
+        ChargeStandoff = 1
+        CustomPr = 2
+    End Enum
+    Public Enum PrType
+        TriangularPulse = 0
+        ChargeWeightStandoff = 1
+        CustomPressure = 2
+        NoPressure = 3
+    End Enum
+    Public Enum SDOF_Analysis_type
+        Displacement = 0
+        kLM = 1
+    End Enum
+    ''' <summary>
+    ''' Orders resistance points by ascending δ.
+    ''' </summary>
+    Public Function compareDisplacements(ByVal p1 As clsResistanceCurve.ResistancePoint, ByVal p2 As clsResistanceCurve.ResistancePoint) As Integer
+        Return p1.δ.CompareTo(p2.δ)
+    End Function
 End Module
