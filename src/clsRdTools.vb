@@ -476,13 +476,12 @@ Public Class clsRdTools
                         'Update the pos_ubound value to be the maximum possible value prior to crossing zero displacement
                         pos_upbound = Rd_P(sortIndex(jp)).IncrementalResponse(ip).d
                         'Is the next value in the resistance series working towards the zero level state (0 shortening)
-                        If Rd_P(sortIndex(jp)).IncrementalResponse(ip).d >= previous_upperBound And Rd_P(sortIndex(jp)).IncrementalResponse(ip).d <= pos_upbound Then
+                        'or does it exceed the stoken maxpos X mark (each point is added once)
+                        If Rd_P(sortIndex(jp)).IncrementalResponse(ip).d >= previous_upperBound And Rd_P(sortIndex(jp)).IncrementalResponse(ip).d <= pos_upbound Or Rd_P(sortIndex(jp)).IncrementalResponse(ip).d > maxposx Then
                             RD_Hydraulic_Jack.IncrementalResponse.Add(Rd_P(sortIndex(jp)).IncrementalResponse(ip))
                         End If
-                        'Check if the response exceeds the stoken maxpos X mark
                         If Rd_P(sortIndex(jp)).IncrementalResponse(ip).d > maxposx Then
                             maxposx = Rd_P(sortIndex(jp)).IncrementalResponse(ip).d
-                            RD_Hydraulic_Jack.IncrementalResponse.Add(Rd_P(sortIndex(jp)).IncrementalResponse(ip))
                         End If
                         'For the negative side in a reference curve
                     ElseIf Rd_P(sortIndex(jp)).IncrementalResponse(ip).d < 0 Then

@@ -246,13 +246,12 @@ Partial Public Class frmRd
 
     ''' <summary>
     ''' The branches act as a step machine driven by whichever panel is visible, and their order
-    ''' matters. And evaluates both operands, so CheckGeneralMemberProperties runs on every click,
-    ''' not only on step 1.
+    ''' matters. Each step's checks run only on that step.
     ''' </summary>
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
 
         'Analysis type window is visible, moving to the moment-curvature window
-        If panelRdAnalysisType.Visible = True And CheckGeneralMemberProperties() Then
+        If panelRdAnalysisType.Visible = True AndAlso CheckGeneralMemberProperties() Then
             Me.Text = "Step 2/3 - Perform moment-curvature analysis"
             panelRdAnalysisType.Visible = False
             panelMPhi.Visible = True
@@ -313,7 +312,7 @@ Partial Public Class frmRd
             MessageBox.Show("Perform moment-curvature analysis prior to generating moment-rotation hinge properties.", "Errors detected in input data", _
                              MessageBoxButtons.OK, MessageBoxIcon.Error)
 
-        ElseIf panelMRot.Visible = True And CheckRdValues() Then
+        ElseIf panelMRot.Visible = True AndAlso CheckRdValues() Then
             'MRot data is visible, proceed to resistance curves
             Me.Text = "Review resistance curves"
             panelRdAnalysisType.Visible = False
@@ -396,7 +395,7 @@ Partial Public Class frmRd
     ''' DialogResult is Abort whenever any dirty flag is set, and Cancel otherwise.
     ''' </summary>
     Private Sub Form_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If objStructure.MPhiIsDirty Or objStructure.MPhiIsDirty Or objStructure.RdIsDirty Then
+        If objStructure.MPhiIsDirty Or objStructure.MRotIsDirty Or objStructure.RdIsDirty Then
             Me.DialogResult = Windows.Forms.DialogResult.Abort
             Me.Dispose()
         Else
@@ -407,7 +406,7 @@ Partial Public Class frmRd
 
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
         ' Same outcome as closing the window: Abort if any flag is dirty, Cancel otherwise.
-        If objStructure.MPhiIsDirty Or objStructure.MPhiIsDirty Or objStructure.RdIsDirty Then
+        If objStructure.MPhiIsDirty Or objStructure.MRotIsDirty Or objStructure.RdIsDirty Then
             Me.DialogResult = Windows.Forms.DialogResult.Abort
             Me.Close()
         Else

@@ -176,7 +176,7 @@ ELimit2:
         End If
         Exit Sub
     End Sub
-    Private Sub CloseForm()
+    Private Sub CloseForm() Handles GeneralPropertiesToolStripMenuItem.Click, StructurePropertiesToolStripMenuItem.Click, ResistanceCurveToolStripMenuItem.Click, AppliedPressureToolStripMenuItem.Click, SDOFTimehistoryToolStripMenuItem.Click, PIDiagramToolStripMenuItem.Click
 
         My.Settings.chkGeneralInfo = GeneralPropertiesToolStripMenuItem.Checked
         My.Settings.chkStructureProperties = StructurePropertiesToolStripMenuItem.Checked

@@ -477,36 +477,42 @@ Partial Class frmSDOF
         'GeneralPropertiesToolStripMenuItem
         '
         Me.GeneralPropertiesToolStripMenuItem.Name = "GeneralPropertiesToolStripMenuItem"
+        Me.GeneralPropertiesToolStripMenuItem.CheckOnClick = True
         Me.GeneralPropertiesToolStripMenuItem.Size = New System.Drawing.Size(195, 22)
         Me.GeneralPropertiesToolStripMenuItem.Text = "   - General Properties"
         '
         'StructurePropertiesToolStripMenuItem
         '
         Me.StructurePropertiesToolStripMenuItem.Name = "StructurePropertiesToolStripMenuItem"
+        Me.StructurePropertiesToolStripMenuItem.CheckOnClick = True
         Me.StructurePropertiesToolStripMenuItem.Size = New System.Drawing.Size(195, 22)
         Me.StructurePropertiesToolStripMenuItem.Text = "   - Structure Properties"
         '
         'ResistanceCurveToolStripMenuItem
         '
         Me.ResistanceCurveToolStripMenuItem.Name = "ResistanceCurveToolStripMenuItem"
+        Me.ResistanceCurveToolStripMenuItem.CheckOnClick = True
         Me.ResistanceCurveToolStripMenuItem.Size = New System.Drawing.Size(195, 22)
         Me.ResistanceCurveToolStripMenuItem.Text = "   - Resistance Curve"
         '
         'AppliedPressureToolStripMenuItem
         '
         Me.AppliedPressureToolStripMenuItem.Name = "AppliedPressureToolStripMenuItem"
+        Me.AppliedPressureToolStripMenuItem.CheckOnClick = True
         Me.AppliedPressureToolStripMenuItem.Size = New System.Drawing.Size(195, 22)
         Me.AppliedPressureToolStripMenuItem.Text = "   - Applied Pressure"
         '
         'SDOFTimehistoryToolStripMenuItem
         '
         Me.SDOFTimehistoryToolStripMenuItem.Name = "SDOFTimehistoryToolStripMenuItem"
+        Me.SDOFTimehistoryToolStripMenuItem.CheckOnClick = True
         Me.SDOFTimehistoryToolStripMenuItem.Size = New System.Drawing.Size(195, 22)
         Me.SDOFTimehistoryToolStripMenuItem.Text = "   - SDOF time-history"
         '
         'PIDiagramToolStripMenuItem
         '
         Me.PIDiagramToolStripMenuItem.Name = "PIDiagramToolStripMenuItem"
+        Me.PIDiagramToolStripMenuItem.CheckOnClick = True
         Me.PIDiagramToolStripMenuItem.Size = New System.Drawing.Size(195, 22)
         Me.PIDiagramToolStripMenuItem.Text = "   - PI diagram"
         '

@@ -720,29 +720,29 @@ Public Module modMisc
                             Case 1
                                 Paragraph.Add(New iTextSharp.text.Chunk("One or more axial loads." & Environment.NewLine, fontBody))
                                 Paragraph.Add(New iTextSharp.text.Chunk("       Initial axial load: ", fontBody))
-                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MinAxialLoad, 2).ToString & " kN" & Environment.NewLine))
+                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MinAxialLoad / 1000, 2).ToString & " kN" & Environment.NewLine))
                                 Paragraph.Add(New iTextSharp.text.Chunk("       End axial load: ", fontBody))
-                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MaxAxialLoad, 2).ToString & " kN" & Environment.NewLine))
+                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MaxAxialLoad / 1000, 2).ToString & " kN" & Environment.NewLine))
                                 Paragraph.Add(New iTextSharp.text.Chunk("       Number of intermediate load steps: ", fontBody))
                                 Paragraph.Add(New iTextSharp.text.Chunk(obj.MPhi.NumAxialLoadIncrements.ToString & Environment.NewLine))
                             Case 2
                                 Paragraph.Add(New iTextSharp.text.Chunk("Variable axial load." & Environment.NewLine, fontBody))
                                 Paragraph.Add(New iTextSharp.text.Chunk("       Initial axial load: ", fontBody))
-                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MinAxialLoad, 2).ToString & " kN" & Environment.NewLine))
+                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MinAxialLoad / 1000, 2).ToString & " kN" & Environment.NewLine))
                                 Paragraph.Add(New iTextSharp.text.Chunk("       End axial load: ", fontBody))
-                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MaxAxialLoad, 2).ToString & " kN" & Environment.NewLine))
+                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MaxAxialLoad / 1000, 2).ToString & " kN" & Environment.NewLine))
                                 Paragraph.Add(New iTextSharp.text.Chunk("       Number of intermediate load steps: ", fontBody))
                                 Paragraph.Add(New iTextSharp.text.Chunk(obj.MPhi.NumAxialLoadIncrements.ToString & Environment.NewLine))
                             Case 3
                                 Paragraph.Add(New iTextSharp.text.Chunk("Post-peak FRP debonding." & Environment.NewLine, fontBody))
                                 Paragraph.Add(New iTextSharp.text.Chunk("       Axial load: ", fontBody))
-                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MinAxialLoad, 2).ToString & " kN" & Environment.NewLine))
+                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MinAxialLoad / 1000, 2).ToString & " kN" & Environment.NewLine))
                             Case 4
                                 Paragraph.Add(New iTextSharp.text.Chunk("Compression membrane arching action." & Environment.NewLine, fontBody))
                                 Paragraph.Add(New iTextSharp.text.Chunk("       Axial load: ", fontBody))
-                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MinAxialLoad, 2).ToString & " kN" & Environment.NewLine))
+                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.MPhi.MinAxialLoad / 1000, 2).ToString & " kN" & Environment.NewLine))
                                 Paragraph.Add(New iTextSharp.text.Chunk("       Axial stiffness of lateral supports: ", fontBody))
-                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.AxialSupportStiffness, 2).ToString & " kN" & Environment.NewLine))
+                                Paragraph.Add(New iTextSharp.text.Chunk(Math.Round(obj.AxialSupportStiffness, 2).ToString & " kN/mm" & Environment.NewLine))
                         End Select
                         Paragraph.Add(New iTextSharp.text.Chunk("Support Conditions: ", fontBodyBold))
                         Select Case obj.SupportType
@@ -1169,6 +1169,8 @@ Public Module modMisc
                     Case 3
                         Paragraph1.Add(New iTextSharp.text.Chunk("Custom time-history" & Environment.NewLine & Environment.NewLine, fontBody))
                         Adoc.Add(Paragraph1)
+                        ' A new paragraph for the note printed below the table.
+                        Paragraph1 = New iTextSharp.text.Paragraph()
 
                         Dim myTable As iTextSharp.text.pdf.PdfPTable = New iTextSharp.text.pdf.PdfPTable(2)
                         myTable.KeepTogether = True
@@ -1216,6 +1218,7 @@ Public Module modMisc
 
 
                         Paragraph1.Add(New iTextSharp.text.Chunk(Environment.NewLine, fontBody))
+                        Adoc.Add(Paragraph1)
 
                         Dim graphPr As New ZedGraph.ZedGraphControl
                         graphPr.Width = 800
@@ -1321,7 +1324,7 @@ Public Module modMisc
         ''''''''''''''''''''''''''''''''''''''''''''''
         ' PI diagram
         ''''''''''''''''''''''''''''''''''''''''''''''
-        If My.Settings.chkSDOFHistory Then
+        If My.Settings.chkPIDiagram Then
             n += 1
             Adoc.Add(New iTextSharp.text.Paragraph(n & ". PI Diagram" & Environment.NewLine, fontH1))
             Try
