@@ -65,6 +65,18 @@ Public Class NaviBar
         End Set
     End Property
 
+    ''' <summary>The bar and its bands keep their designed sizes (227 px open, 33 px collapsed)
+    ''' when the form scales to its font, as the main window's collapse handler expects those widths.</summary>
+    Protected Overrides Sub ScaleControl(factor As SizeF, specified As BoundsSpecified)
+        MyBase.ScaleControl(New SizeF(1, factor.Height), specified)
+    End Sub
+
+    Protected Overrides ReadOnly Property ScaleChildren As Boolean
+        Get
+            Return False
+        End Get
+    End Property
+
     Private ReadOnly Property Bands As List(Of NaviBand)
         Get
             Return Controls.OfType(Of NaviBand)().ToList()
