@@ -94,20 +94,20 @@ Public Class clsFF_MS_PL
             Analyze(L, L2, NegativeHinge, NNBH, NewPH, NPBH + 1, EIneg, UnloadingResponse, buffer)
         End If
 
-        ' Points are shared references, so negating here also changes the LoadingResponse objects.
-        ' Rd is appended to, not cleared.
+        ' Analyze gives d and R positive here (wn > 0), so the inbound points stay positive, as in
+        ' clsFF2, clsSS2 and clsSS_MS_PL. Rd is appended to, not cleared.
         For Each ptResponse In LoadingResponse
-            ptResponse.d = -1.0 * ptResponse.d
-            ptResponse.R = -1.0 * ptResponse.R
             Rd.Add(ptResponse)
         Next
 
         LoadingResponse.Clear()
 
-        ' Rebound points go to the front in reverse order. The first is skipped because both lists
-        ' start with the zero origin from Analyze.
+        ' Rebound points are negated and go to the front in reverse order. The first is skipped
+        ' because both lists start with the zero origin from Analyze.
         For Each ptReverseResponse In UnloadingResponse
             If UnloadingResponse(0) IsNot ptReverseResponse Then
+                ptReverseResponse.d = -1.0 * ptReverseResponse.d
+                ptReverseResponse.R = -1.0 * ptReverseResponse.R
                 Rd.Insert(0, ptReverseResponse)
             End If
         Next

@@ -30,7 +30,7 @@ Partial Public Class frmAddCircularReinf
     Public Sub New(ByVal unconfinedDiameter As Double, ByVal confinedDiameter As Double)
         InitializeComponent()
         ' The diameters guide the choice of radius; the bars start on the edge of the confined core.
-        lblDiameters.Text = "Section diameter = " & unconfinedDiameter & " mm, confined core = " & confinedDiameter & " mm"
+        If unconfinedDiameter > 0 Then lblDiameters.Text = "Section diameter = " & unconfinedDiameter & " mm, confined core = " & confinedDiameter & " mm"
         If confinedDiameter > 0 Then txtr.Text = confinedDiameter / 2
     End Sub
 End Class

@@ -84,6 +84,7 @@ Public Class frmArchingAction
         For i = 0 To ConcreteSS.GetUpperBound(0) - 1
             grdConcreteSS.Rows.Add(New String() {CStr(ConcreteSS(i, 0)), CStr(ConcreteSS(i, 1))})
         Next
+        txtfc_leave(Nothing, Nothing)
 
     End Sub
 
@@ -92,7 +93,7 @@ Public Class frmArchingAction
         'scale stress in stress strain relationship
         Dim normalize_fc As Double = ConcreteSS(10, 1)
 
-        For i = 0 To ConcreteSS.GetUpperBound(0) - 1
+        For i = 0 To ConcreteSS.GetUpperBound(0)
             ConcreteSS(i, 1) = ConcreteSS(i, 1) / normalize_fc * Val(txtfc.Text)
         Next
 

@@ -21,6 +21,8 @@ Public Class frmCustomResistanceCurve
         objStructure.Rebar = New clsReinforcingSteel
         objStructure.EBFRP = New clsEBFRP
         objStructure.MPhi = New clsMomentCurvature
+        objStructure.Length = Val(txtL.Text)
+        objStructure.RotationalSpringStiffness = Val(txtkrot.Text)
 
         'initialize the chart
         initializeGraph(gphRd, "Displacement (mm)", "Resistance (kN)", "Resistance Functions")
@@ -91,9 +93,8 @@ Public Class frmCustomResistanceCurve
                         .NegativeHinge = getHingeProperties(frmAddEdit.grdNegativeHinge)
                         .NNBH = frmAddEdit.grdNegativeHinge.RowCount - 1
                     End With
-                    objStructure.HingeArray.RemoveAt(lFoundIndex)
-                    objStructure.HingeArray.Add(rdObjHingeMatch)
-                    MsgBox("replacing!")
+                    objStructure.HingeArray(lFoundIndex) = rdObjHingeMatch
+                    PopulateMPRotTreeView(objStructure.HingeArray, tvwMain, False)
                 ElseIf boxRes = Windows.Forms.DialogResult.No Then
                     MsgBox("Hinge properties for specified axial load already exist and have been discarded.", MsgBoxStyle.Information, "Hinge properties discarded")
                 End If
@@ -288,9 +289,11 @@ Public Class frmCustomResistanceCurve
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
         Dim CopiedData As New Text.StringBuilder
         Dim i As Integer = 0
-        MsgBox(Me.tvwMain.SelectedNode.Text.ToString & vbCrLf & objStructure.BuiltInResistanceFunctions.Item(Me.tvwMain.SelectedNode.Index).P.ToString)
+        Dim rfSelected As arrLoadDeformation = objStructure.BuiltInResistanceFunctions.Find(Function(rf) rf.keyP = Me.tvwMain.SelectedNode.Text)
+        If rfSelected Is Nothing Then MsgBox("Run a batch analysis that includes " & Me.tvwMain.SelectedNode.Text & " first.") : Exit Sub
+        MsgBox(Me.tvwMain.SelectedNode.Text.ToString & vbCrLf & rfSelected.P.ToString)
         CopiedData.AppendLine("dmid (mm)" & vbTab & "R (kN)" & vbTab & "kLM" & vbTab & "Δplshort (m)" & vbTab & "θend (rad)")
-        For Each rdObjLoadDefmid As ptLoadDeformation In objStructure.BuiltInResistanceFunctions.Item(Me.tvwMain.SelectedNode.Index).IncrementalResponse
+        For Each rdObjLoadDefmid As ptLoadDeformation In rfSelected.IncrementalResponse
             CopiedData.AppendLine(rdObjLoadDefmid.d * 1000 & vbTab & rdObjLoadDefmid.R / 1000 & vbTab & rdObjLoadDefmid.kLM & vbTab & rdObjLoadDefmid.Δ & vbTab & rdObjLoadDefmid.MemberResponse(0, 2))
         Next
         My.Computer.Clipboard.SetText(CopiedData.ToString)

@@ -317,7 +317,7 @@ Partial Public Class frmRd
         menuStrip.Items.Insert(2, blankMenuItem)
 
         'modify tool strip item to copy image
-        menuStrip.Items.Item("Copy").Text = "Copy image"
+        menuStrip.Items.Item("copy").Text = "Copy image"
 
     End Sub
 
@@ -405,7 +405,7 @@ Partial Public Class frmRd
         menuStrip.Items.Insert(2, blankMenuItem)
 
         'modify tool strip item to copy image
-        menuStrip.Items.Item("Copy").Text = "Copy image"
+        menuStrip.Items.Item("copy").Text = "Copy image"
 
     End Sub
 
@@ -442,7 +442,7 @@ Partial Public Class frmRd
         menuStrip.Items.Insert(2, blankMenuItem)
 
         'modify tool strip item to copy image
-        menuStrip.Items.Item("Copy").Text = "Copy image"
+        menuStrip.Items.Item("copy").Text = "Copy image"
 
     End Sub
 

@@ -397,6 +397,17 @@ ELimit2:
         hcFrm.Show()
 
     End Sub
+    Private Sub HingeWorkbenchToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles HingeWorkbenchToolStripMenuItem.Click
+        Dim frmWorkbench As New frmCustomResistanceCurve
+        frmWorkbench.objStructure = New clsStructuralAnalysis
+        frmWorkbench.Show()
+    End Sub
+
+    Private Sub ArchingActionToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ArchingActionToolStripMenuItem.Click
+        Dim frmArching As New frmArchingAction
+        frmArching.Show()
+    End Sub
+
     Private Sub btnGenerateRd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnGenerateRd.Click, ToolStripButton1.Click
 
         tspMain.Focus()

@@ -60,6 +60,9 @@ Partial Class frmSDOF
     Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbtnTools As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents HingeWorkbenchToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArchingActionToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Label34 As System.Windows.Forms.Label
     Friend WithEvents txtInitialVelocity As System.Windows.Forms.TextBox
     Friend WithEvents Label12 As System.Windows.Forms.Label

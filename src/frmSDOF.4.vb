@@ -96,8 +96,6 @@ Partial Public Class frmSDOF
             txtArea.Text = .SDOF.Properties.Area
             txtDamping.Text = .SDOF.Properties.Damping
 
-            cboLoadDeformationCurveType.SelectedIndex = .SDOF.Properties.RdType
-
             'Showing custom resistance function
             For intCounter As Integer = 0 To .CustomResistancefunction.Rd_kLM.Count - 1
                 grdRdkLM.Rows.Add()
@@ -105,6 +103,8 @@ Partial Public Class frmSDOF
                 grdRdkLM.Rows.Item(intCounter).Cells(1).Value = .CustomResistancefunction.Rd_kLM(intCounter).R
                 grdRdkLM.Rows.Item(intCounter).Cells(2).Value = .CustomResistancefunction.Rd_kLM(intCounter).kLM
             Next
+            ' Set after the grid is filled: choosing the type draws the curve from the grid.
+            cboLoadDeformationCurveType.SelectedIndex = .SDOF.Properties.RdType
 
             PopulateRdListBox(lstRd, .BuiltInResistanceFunctions, .lstRdSelectedIndex)
             If .BuiltInResistanceFunctions.Count > 1 Then lstRd.SelectedIndex = .lstRdSelectedIndex

@@ -24,6 +24,10 @@ Partial Class frmSDOF
         Me.SaveAsToolStripButton = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
+        Me.HingeWorkbenchToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem("Hinge-based resistance workbench")
+        Me.ArchingActionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem("Arching action calculator")
+        Me.tsbtnTools = New System.Windows.Forms.ToolStripDropDownButton("Tools")
+        Me.tsbtnTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HingeWorkbenchToolStripMenuItem, Me.ArchingActionToolStripMenuItem})
         Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton()
         Me.RunSDOFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -288,7 +292,7 @@ Partial Class frmSDOF
         '
         'tspMain
         '
-        Me.tspMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripButton1, Me.OpenToolStripButton1, Me.SaveToolStripButton1, Me.SaveAsToolStripButton, Me.ToolStripSeparator8, Me.ToolStripButton1, Me.ToolStripSeparator5, Me.ToolStripDropDownButton1, Me.ToolStripButton7, Me.ToolStripSeparator10, Me.tsbtnReport, Me.ToolStripSeparator9, Me.HelpToolStripButton1})
+        Me.tspMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripButton1, Me.OpenToolStripButton1, Me.SaveToolStripButton1, Me.SaveAsToolStripButton, Me.ToolStripSeparator8, Me.ToolStripButton1, Me.tsbtnTools, Me.ToolStripSeparator5, Me.ToolStripDropDownButton1, Me.ToolStripButton7, Me.ToolStripSeparator10, Me.tsbtnReport, Me.ToolStripSeparator9, Me.HelpToolStripButton1})
         Me.tspMain.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.HorizontalStackWithOverflow
         Me.tspMain.Location = New System.Drawing.Point(0, 0)
         Me.tspMain.Name = "tspMain"

@@ -3,8 +3,8 @@ Public Class ReportTests
     ''' <summary>
     ''' A 300 x 500 mm member with a built-in elastic-plastic resistance function (yield 100 kN at
     ''' ±10 mm), compression membrane action with 150 kN axial load and 250 kN/mm supports, 500 kg
-    ''' on 1 m² under a 100 kPa, 10 ms triangular pulse. The SDOF analysis and a PI curve for a
-    ''' 20 mm target are run as the form's workers run them.
+    ''' on 1 m² under a 200 kPa, 10 ms triangular pulse (-20 kPa over a 20 ms negative phase). The
+    ''' SDOF analysis and a PI curve for a 20 mm target are run as the form's workers run them.
     ''' </summary>
     Private Shared Function Analysis() As clsStructuralAnalysis
         Dim a As New clsStructuralAnalysis With {.Title = "Report test wall", .Analyst = "QA", .AnalysisType = 4, .Length = 3, .AxialSupportStiffness = 250}
@@ -13,8 +13,8 @@ Public Class ReportTests
         a.CrossSection.RectangularXS.UnconfinedWidth = 300
         a.CrossSection.RectangularXS.UnconfinedDepth = 500
         a.Materials.UnconfinedConcrete.ssConcrete = New Double(,) {{0, 0}, {0.002, 30}, {0.0035, 25}}
-        Dim rd As New arrLoadDeformation With {.keyP = "P = 150 kN", .δy_pos = 10, .δy_neg = -10, .Ry_pos = 100000, .Ry_neg = -100000, .unloadingstiffness = 10000,
-            .ResistanceFunction = New Double(,) {{-100, -100000, 0.66}, {-10, -100000, 0.78}, {0, 0, 0.78}, {10, 100000, 0.78}, {100, 100000, 0.66}, {0, 0, 0}}}
+        Dim rd As New arrLoadDeformation With {.keyP = "P = 150 kN", .δy_pos = 10, .δy_neg = -10, .Ry_pos = 100, .Ry_neg = -100, .unloadingstiffness = 10,
+            .ResistanceFunction = New Double(,) {{-100, -100, 0.66}, {-10, -100, 0.78}, {0, 0, 0.78}, {10, 100, 0.78}, {100, 100, 0.66}, {0, 0, 0}}}
         a.BuiltInResistanceFunctions.Add(rd)
         a.lstRdSelectedIndex = 0
 
@@ -23,7 +23,10 @@ Public Class ReportTests
         With a.SDOF.Properties
             .Mass = 500 : .Area = 1 : .RdType = 1 : .PrType = 0
             .ResistanceCurve = Curve(rd, False)
-            .TriangularPr = New Double(,) {{0, 100}, {10, 0}, {200, 0}}
+            With .ChargeStandoffBlastParameters
+                .Pr_pos = 200 : .td_pos = 10 : .Pr_neg = -20 : .td_neg = 20
+            End With
+            .TriangularPr = .ChargeStandoffBlastParameters.CalcTriangularBlastEffects()
             .PressureTimeHistory = .TriangularPr
         End With
         a.SDOF.SDOF_Analysis(worker, e)
@@ -82,6 +85,20 @@ Public Class ReportTests
         Assert.Matches("Axial load: +150 kN", all)
         Assert.Matches("Axial stiffness of lateral supports: +250 kN/mm", all)
         Assert.Contains("Resistance Function Name: P = 150 kN", all)
+        Assert.Matches("Peak positive pressure: +200 kPa", all)
+    End Sub
+
+    <Fact> Public Sub LongCustomPressureTableIsFollowedByItsNote()
+        Dim a As clsStructuralAnalysis = Analysis()
+        Dim pr(20, 1) As Double
+        For i As Integer = 0 To 20
+            pr(i, 0) = i : pr(i, 1) = 200 - 10 * i
+        Next
+        a.SDOF.Properties.PrType = 2
+        a.SDOF.Properties.CustomPr = pr
+        Dim all As String = String.Join("", ReportPages(a))
+        Assert.Contains("Custom time-history", all)
+        Assert.Contains("Only displaying the first 15 rows of the custom pressure time-history.", all)
     End Sub
 
     <Fact> Public Sub UntickedPIDiagramIsLeftOutButSDOFStays()

@@ -34,8 +34,9 @@ Module UpdateServer
                     Dim body As String = ""
                     If requestLine IsNot Nothing AndAlso requestLine.StartsWith("GET ") Then
                         ' The file is read on every request, so a changed version is served at once.
+                        ' It is trimmed, so a final line break does not show in the program's message.
                         status = "200 OK"
-                        body = System.IO.File.ReadAllText(file)
+                        body = System.IO.File.ReadAllText(file).Trim()
                     End If
                     Dim bytes() As Byte = Encoding.UTF8.GetBytes(body)
                     Dim head() As Byte = Encoding.ASCII.GetBytes("HTTP/1.0 " & status & vbCrLf & "Content-Type: text/plain" & vbCrLf &
