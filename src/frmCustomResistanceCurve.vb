@@ -401,7 +401,7 @@ Public Class frmCustomResistanceCurve
         tsLine1.Text = "Line1"
         menuStrip.Items.Insert(2, tsLine1)
 
-        menuStrip.Items("Copy").Text = "Copy image"
+        menuStrip.Items("copy").Text = "Copy image"
     End Sub
 
     Private Sub MyContextMenuBuilder2(ByVal control As ZedGraph.ZedGraphControl, _
@@ -432,7 +432,7 @@ Public Class frmCustomResistanceCurve
         tsLine1.Text = "Line1"
         menuStrip.Items.Insert(2, tsLine1)
 
-        menuStrip.Items("Copy").Text = "Copy image"
+        menuStrip.Items("copy").Text = "Copy image"
     End Sub
 
     Private Sub CopyDataToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyDataToolStripMenuItem.Click

@@ -399,7 +399,7 @@ Public Class frmHystereticModelCheck
         ' Index 2 puts the separator after the new item and the first built-in item.
         menuStrip.Items.Insert(2, Ot_Line)
 
-        Dim tsi As ToolStripItem = menuStrip.Items("Copy")
+        Dim tsi As ToolStripItem = menuStrip.Items("copy")
         tsi.Text = "Copy image"
 
     End Sub

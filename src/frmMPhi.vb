@@ -532,7 +532,7 @@ Public Class frmMPhi
         menuStrip.Items.Insert(2, newSP)
         ' This relies on the default ZedGraph context menu holding an item keyed "Copy". If there
         ' is no such item, Item returns Nothing and this line throws.
-        menuStrip.Items.Item("Copy").Text = "Copy image"
+        menuStrip.Items.Item("copy").Text = "Copy image"
     End Sub
 
     Private Sub CopyPlotDataToClipboardAsCSVFromContextMenu(ByVal sender As System.Object, ByVal e As System.EventArgs)

@@ -46,7 +46,7 @@ Partial Public Class frmSDOF
 
         ' This relies on ZedGraph's built-in menu having an item named "Copy". If no item has that
         ' name, the lookup returns Nothing and setting Text throws.
-        menuStrip.Items.Item("Copy").Text = "Copy image"
+        menuStrip.Items.Item("copy").Text = "Copy image"
     End Sub
 
     Private Sub MyContextMenuBuilderRdklm(ByVal control As ZedGraph.ZedGraphControl, _
@@ -79,7 +79,7 @@ Partial Public Class frmSDOF
         ' one built-in item later when the chart has no curves.
         menuStrip.Items.Insert(2, toolStripSeparator1)
 
-        menuStrip.Items.Item("Copy").Text = "Copy image"
+        menuStrip.Items.Item("copy").Text = "Copy image"
 
     End Sub
     Private Sub MyContextMenuBuilderLoading(ByVal control As ZedGraph.ZedGraphControl, _
@@ -110,7 +110,7 @@ Partial Public Class frmSDOF
         toolStripSeparator1.Text = "Line1"
         menuStrip.Items.Insert(2, toolStripSeparator1)
 
-        menuStrip.Items.Item("Copy").Text = "Copy image"
+        menuStrip.Items.Item("copy").Text = "Copy image"
 
     End Sub
 
@@ -161,7 +161,7 @@ Partial Public Class frmSDOF
             menuStrip.Items.Insert(3, toolStripSeparator1)
         End If
 
-        menuStrip.Items.Item("Copy").Text = "Copy image"
+        menuStrip.Items.Item("copy").Text = "Copy image"
 
     End Sub
 
