@@ -216,18 +216,18 @@
         Do
             eTop += CompressiveStrainIncrement
             If eTop < -1 Then
-                failure = "No material failed before a top fibre strain of -1."
+                failure = "No material failed before a compression fibre strain of -1."
                 Exit Do
             End If
             Dim et As Double = eTop
             Dim f As Func(Of Double, Double) = Function(x) calcMPhi(et, x, P, a, b, materials, sd, rd, fd, c, d)(4) - P
             If Not FindRoot(f, eBtm, eTop, eBtm + 1, eBtm) Then
-                failure = "No equilibrium found at a top fibre strain of " & eTop.ToString("0.00000") & "."
+                failure = "No equilibrium found at a compression fibre strain of " & eTop.ToString("0.00000") & "."
                 Exit Do
             End If
             failure = FailureAt(eTop, eBtm, materials, sd, rd, fd)
             If failure <> "" Then
-                failure &= " at a top fibre strain of " & eTop.ToString("0.00000") & "."
+                failure &= " at a compression fibre strain of " & eTop.ToString("0.00000") & "."
                 Exit Do
             End If
             Dim r As Double() = calcMPhi(eTop, eBtm, P, a, b, materials, sd, rd, fd, c, d)

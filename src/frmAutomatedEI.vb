@@ -48,7 +48,7 @@ Public Class frmAutomatedEI
             keyNeg(0, 1) = 0
             keyNeg(1, 1) = objHinge.NegativeHinge(0, 1) * -1.25
             keyNeg(1, 0) = keyNeg(1, 1) / objHinge.EIPos
-            plotEIData(gphMPhi, keyNeg, "EIneg", 0, 2, 1)
+            plotEIData(gphMPhi, keyNeg, "EIpos", 0, 2, 1)
             gphMPhi.Invalidate()
         Else
             For Each member As CurveItem In gphMPhi.GraphPane.CurveList

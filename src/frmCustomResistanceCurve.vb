@@ -292,7 +292,6 @@ Public Class frmCustomResistanceCurve
         Dim rfSelected As arrLoadDeformation = objStructure.BuiltInResistanceFunctions.Find(Function(rf) rf.keyP = Me.tvwMain.SelectedNode.Text)
         If rfSelected Is Nothing Then MsgBox("Run a batch analysis that includes " & Me.tvwMain.SelectedNode.Text & " first.") : Exit Sub
         MsgBox(Me.tvwMain.SelectedNode.Text.ToString & vbCrLf & rfSelected.P.ToString)
-        CopiedData.AppendLine("dmid (mm)" & vbTab & "R (kN)" & vbTab & "kLM" & vbTab & "Δplshort (m)" & vbTab & "θend (rad)")
         For Each rdObjLoadDefmid As ptLoadDeformation In rfSelected.IncrementalResponse
             CopiedData.AppendLine(rdObjLoadDefmid.d * 1000 & vbTab & rdObjLoadDefmid.R / 1000 & vbTab & rdObjLoadDefmid.kLM & vbTab & rdObjLoadDefmid.Δ & vbTab & rdObjLoadDefmid.MemberResponse(0, 2))
         Next

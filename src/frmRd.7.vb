@@ -570,7 +570,6 @@ Partial Public Class frmRd
         'the curve of the hinge selected in the M-θ tree, found by its key
         Dim rf As arrLoadDeformation = objStructure.BuiltInResistanceFunctions.Find(Function(r) tvwMRot.SelectedNode IsNot Nothing AndAlso r.keyP = tvwMRot.SelectedNode.Name)
         If rf Is Nothing Then Exit Sub
-        CopiedData.AppendLine("dmid (mm)" & vbTab & "R (kN)" & vbTab & "kLM" & vbTab & "Δplshort (m)" & vbTab & "θend (rad)")
         For Each rdObjLoadDefmid As ptLoadDeformation In rf.IncrementalResponse
             CopiedData.AppendLine(rdObjLoadDefmid.d * 1000 & vbTab & rdObjLoadDefmid.R / 1000 & vbTab & rdObjLoadDefmid.kLM & vbTab & rdObjLoadDefmid.Δ & vbTab & rdObjLoadDefmid.MemberResponse(0, 2))
         Next

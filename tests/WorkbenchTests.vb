@@ -61,6 +61,19 @@ Public Class WorkbenchTests
             Assert.Equal(expected(i).R * 0.001, plotted.Points(i).Y, 9)
             Assert.Equal(expected(i).kLM, kLM.Points(i).Y, 9)
         Next
+    End Sub
+
+    <Fact>
+    Public Sub AutomatedEIPickerDrawsBothStiffnessLines()
+        Dim f As New frmAutomatedEI(New List(Of clsHingeProperty) From {Hinge(0), Hinge(100)}, New Windows.Forms.ImageList)
+        f.Show()
+        Dim tree As Windows.Forms.TreeView = Ctl(f, "tvwMain")
+        tree.SelectedNode = tree.Nodes(0).Nodes(1)
+        GetType(frmAutomatedEI).GetMethod("PlotHingeData", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f, {1})
+        Dim curves As ZedGraph.CurveList = DirectCast(Ctl(f, "gphMPhi"), ZedGraph.ZedGraphControl).GraphPane.CurveList
+        ' From the origin to 1.25 x 20000 Nm, one line each way at the slope EI.
+        Assert.Equal(25000 / EI, curves("EIneg").Points(1).X, 9)
+        Assert.Equal(-25000 / EI, curves("EIpos").Points(1).X, 9)
         f.Close()
     End Sub
 
