@@ -137,9 +137,9 @@ Public Class frmMPhi
         If IsNothing(Me.objMaterialProperties.FRP.ssFRP) Then
             Me.lblFRPModel.Text = "None defined"
         Else
-            ' A stress-strain table whose (1,1) entry is zero is shown as no FRP defined, the same
-            ' as a missing table.
-            If Me.objMaterialProperties.FRP.ssFRP(1, 1) = 0 Then
+            ' Row 1 is the origin (frmFRPSS.getFRPSS), so a table whose tension end in row 2 is
+            ' zero is shown as no FRP defined, the same as a missing table.
+            If Me.objMaterialProperties.FRP.ssFRP(2, 1) = 0 Then
                 Me.lblFRPModel.Text = "None defined"
             Else
                 Me.lblFRPModel.Text = "Linear elastic"

@@ -719,7 +719,8 @@ Partial Public Class frmRd
         If IsNothing(objStructure.Materials.FRP.ssFRP) Then
             'User has not defined FRP stress strain model
             lblFRPModel.Text = "None defined"
-        ElseIf objStructure.Materials.FRP.ssFRP(1, 1) = 0 Then
+        ElseIf objStructure.Materials.FRP.ssFRP(2, 1) = 0 Then
+            ' Row 1 is the origin (frmFRPSS.getFRPSS), so the tension end in row 2 tells.
             lblFRPModel.Text = "None defined"
         Else
             lblFRPModel.Text = "Linear elastic"

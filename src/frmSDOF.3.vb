@@ -485,7 +485,7 @@ ELimit2:
             txtPosYieldD.Text = 0
             txtNegYieldD.Text = 0
             txtUnloadingStiffness.Text = 0
-        ElseIf objStructure.BuiltInResistanceFunctions.Count > 0 Then
+        ElseIf objStructure.BuiltInResistanceFunctions.Count > 0 And objStructure.lstRdSelectedIndex > -1 Then
             txtPosYieldD.Text = objStructure.BuiltInResistanceFunctions(objStructure.lstRdSelectedIndex).δy_pos.ToString("n2")
             txtNegYieldD.Text = objStructure.BuiltInResistanceFunctions(objStructure.lstRdSelectedIndex).δy_neg.ToString("n2")
             txtUnloadingStiffness.Text = objStructure.BuiltInResistanceFunctions(objStructure.lstRdSelectedIndex).unloadingstiffness.ToString("n2")

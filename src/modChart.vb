@@ -437,6 +437,8 @@ Module modChart
     ''' </summary>
     Public Sub plotData(ByVal graph As ZedGraph.ZedGraphControl, ByVal data(,) As Double, ByVal curve_title As String, ByVal x As Integer, ByVal num_rows As Integer, ByVal y As Integer, ByVal fill_curve As Boolean)
 
+        ' Under Mono a closing form's grids raise RowsRemoved after its graphs are disposed.
+        If graph.GraphPane Is Nothing Then Exit Sub
         Dim bolCurveExists As Boolean = False
 
         For Each crv As ZedGraph.CurveItem In graph.GraphPane.CurveList
