@@ -102,9 +102,10 @@ Public Class clsSDOF
                 Pr(i, 0) = Properties.PressureTimeHistory(i, 0) / 1000
                 Pr(i, 1) = Properties.PressureTimeHistory(i, 1) * 1000
             Next
-        ElseIf Properties.PrType = 3 Then
-            ' PrType 3 is a zero-load history. Its load window ends at Pr(0,0) = 0, so Pr1 is
-            ' always 0 and only the initial conditions drive the motion.
+        ElseIf Properties.PrType = 3 Or Properties.PrType = -1 Then
+            ' PrType 3, or none chosen (initial conditions only), is a zero-load history. Its load
+            ' window ends at Pr(0,0) = 0, so Pr1 is always 0 and only the initial conditions drive
+            ' the motion.
             length = 1
             ReDim Pr(1, 1)
             Pr(0, 0) = 0

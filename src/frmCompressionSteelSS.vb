@@ -3,7 +3,8 @@ Partial Public Class frmCompressionSteelSS
 
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         ' OK_Button has no DialogResult of its own, so invalid input keeps the dialog open.
-        If CheckValues() = True Then
+        Dim ey As Double = Val(txtDIFYield.Text) * Val(txtYieldStrength.Text) / Val(txtModulus.Text)
+        If CheckSteelValues(cboType, gpbSteelProperties, grdCustomSteelSS, ey, Val(txtHardeningStrain.Text), Val(txtUltimateStrain.Text)) Then
             Me.DialogResult = System.Windows.Forms.DialogResult.OK
             Me.Close()
         End If
@@ -23,49 +24,6 @@ Partial Public Class frmCompressionSteelSS
     Private Sub SetIsDirty(ByVal sender As System.Object, ByVal e As System.EventArgs)
         is_Dirty = True
     End Sub
-    Private Function CheckValues() As Boolean
-        Dim Flag As Boolean = True
-        Dim ErrorMessage As String = ""
-        If cboType.SelectedIndex = -1 Then
-            ErrorMessage = ErrorMessage & "Please define a stress-strain relationship." & vbCrLf
-            Flag = False
-        End If
-        If cboType.SelectedIndex = 0 Or cboType.SelectedIndex = 1 Then
-            For Each ctrls As Object In gpbSteelProperties.Controls
-                ' Val gives 0 for empty or non-numeric text, so such entries are refused as well.
-                If TypeOf ctrls Is TextBox AndAlso Val(ctrls.Text) <= 0 Then
-                    ErrorMessage = ErrorMessage & ctrls.Tag & " must be greater than zero." & vbCrLf
-                    Flag = False
-                End If
-            Next
-            ' The table's strains must rise: yield strain < esh < eu.
-            Dim ey As Double = Val(txtDIFYield.Text) * Val(txtYieldStrength.Text) / Val(txtModulus.Text)
-            If Flag And Not (ey < Val(txtHardeningStrain.Text) And Val(txtHardeningStrain.Text) < Val(txtUltimateStrain.Text)) Then
-                ErrorMessage = ErrorMessage & "The hardening strain must lie between the yield strain (" & ey.ToString("g3") & ") and the ultimate strain." & vbCrLf
-                Flag = False
-            End If
-        End If
-        If cboType.SelectedItem = "Custom" Then
-            Dim SteelSS(,) As Double = getSteelSS()
-            ' GetUpperBound(0) is the number of entered points, because getSteelSS keeps one spare
-            ' row.
-            If SteelSS.GetUpperBound(0) <= 1 Then
-                ErrorMessage = ErrorMessage & "At least 2 points must define the custom stress-strain curve." & vbCrLf
-                Flag = False
-            End If
-            For Each v As Double In SteelSS
-                If v < 0 Then
-                    ErrorMessage = ErrorMessage & "Strains and stresses are entered as positive magnitudes." & vbCrLf
-                    Flag = False
-                    Exit For
-                End If
-            Next
-        End If
-        If Flag = False Then
-            MessageBox.Show(ErrorMessage, "Errors detected in input data", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        End If
-        Return Flag
-    End Function
 
     ''' <summary>
     ''' Rows are (strain, stress) as positive magnitudes with the dynamic increase factors
@@ -76,8 +34,7 @@ Partial Public Class frmCompressionSteelSS
         Dim SteelSS(1, 1) As Double
         Select Case cboType.SelectedItem
             Case "No bar buckling", "Bar buckling"
-                ' The bare bar follows the tension steel curve: elastic to (fy/Es, fy), plateau to
-                ' (esh, fsh), then the hardening parabola to (eu, fu), the DIFs applied.
+                ' The bare bar follows the tension steel curve, the DIFs applied.
                 Dim fy As Double = Val(txtDIFYield.Text) * Val(txtYieldStrength.Text)
                 Dim fsh As Double = Val(txtDIFYield.Text) * Val(txtHardeningStrength.Text)
                 Dim fu As Double = Val(txtDIFUltimate.Text) * Val(txtUltimateStrength.Text)
@@ -85,11 +42,7 @@ Partial Public Class frmCompressionSteelSS
                 Dim esh As Double = Val(txtHardeningStrain.Text)
                 Dim eu As Double = Val(txtUltimateStrain.Text)
                 Dim ey As Double = fy / Es
-                Dim pts As New List(Of Double()) From {New Double() {0, 0}, New Double() {ey, fy}}
-                For ii As Int32 = 0 To 10
-                    Dim strain As Double = esh + 0.1 * ii * (eu - esh)
-                    pts.Add(New Double() {strain, StrainHardeningStress(fsh, fu, strain, esh, eu)})
-                Next
+                Dim pts As List(Of Double()) = StrainHardeningSteelSS(fy, fsh, fu, Es, esh, eu)
                 If cboType.SelectedItem = "Bar buckling" Then
                     ' Dhakal and Maekawa (2002), post-yield buckling of reinforcing bars, driven by
                     ' the slenderness s/db * sqrt(fy/100) with fy (dynamic here) in MPa. At the
@@ -117,19 +70,9 @@ Partial Public Class frmCompressionSteelSS
                         If er < eu Then pts.Add(New Double() {eu, 0.2 * fy})
                     End If
                 End If
-                ' The last row stays zero as the spare row.
-                ReDim SteelSS(pts.Count, 1)
-                For ii As Int32 = 0 To pts.Count - 1
-                    SteelSS(ii, 0) = pts(ii)(0)
-                    SteelSS(ii, 1) = pts(ii)(1)
-                Next
+                SteelSS = ToSteelSS(pts)
             Case "Custom"
-                ' Rows.Count includes the new-row placeholder, which becomes the spare row.
-                ReDim SteelSS(grdCustomSteelSS.Rows.Count - 1, 1)
-                For ii As Int32 = 0 To grdCustomSteelSS.RowCount - 2
-                    SteelSS(ii, 0) = Val(grdCustomSteelSS(0, ii).Value)
-                    SteelSS(ii, 1) = Val(grdCustomSteelSS(1, ii).Value)
-                Next
+                SteelSS = CustomSteelSS(grdCustomSteelSS)
         End Select
         Return SteelSS
     End Function
@@ -186,12 +129,7 @@ Partial Public Class frmCompressionSteelSS
     End Sub
 
     Private Sub grdCustomSteelSS_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles grdCustomSteelSS.CellValidating
-        grdCustomSteelSS.Rows(e.RowIndex).ErrorText = ""
-        If grdCustomSteelSS.Rows(e.RowIndex).IsNewRow Then Return
-        If Not Double.TryParse(e.FormattedValue.ToString(), New Double) Then
-            e.Cancel = True
-            grdCustomSteelSS.Rows(e.RowIndex).ErrorText = "Please enter a number."
-        End If
+        NumberCellValidating(grdCustomSteelSS, e)
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click

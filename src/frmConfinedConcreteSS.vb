@@ -200,13 +200,7 @@ Partial Public Class frmConfinedConcreteSS
     End Sub
 
     Private Sub grdCustomConcSS_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles grdCustomConcSS.CellValidating
-        grdCustomConcSS.Rows(e.RowIndex).ErrorText = ""
-        Dim number As Double
-        If grdCustomConcSS.Rows(e.RowIndex).IsNewRow Then Return
-        If Not Double.TryParse(e.FormattedValue.ToString(), number) Then
-            e.Cancel = True
-            grdCustomConcSS.Rows(e.RowIndex).ErrorText = "Please enter a number."
-        End If
+        NumberCellValidating(grdCustomConcSS, e)
     End Sub
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click

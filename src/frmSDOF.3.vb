@@ -189,6 +189,12 @@ ELimit2:
     End Sub
     Private Sub frmSDOF_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
+        ' The PI chart makes its window in its constructor and is hidden below before the form
+        ' first shows; Mono then leaves that window outside the form until the chart is added again.
+        Controls.Remove(gphPI)
+        Controls.Add(gphPI)
+        gphPI.Bounds = SplitContainer1.Bounds
+
         If My.Application.CommandLineArgs.Count = 0 Then
             'no command line arguments
             ClearInputsForNewAnalysis()
@@ -271,6 +277,8 @@ ELimit2:
     End Sub
     Private Sub grdRdkLM_RowsRemoved(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowsRemovedEventArgs) Handles grdRdkLM.RowsRemoved
 
+        ' Under Mono a closing form's grids raise RowsRemoved after its graphs are disposed.
+        If gphRdkLM.GraphPane Is Nothing Then Exit Sub
         PlotRdkLMHysteresis(-1)
 
     End Sub

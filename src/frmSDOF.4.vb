@@ -303,7 +303,9 @@ Partial Public Class frmSDOF
         End If
     End Sub
 
-    Private Sub grdRdkLM_RowLeave(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles grdRdkLM.RowLeave
+    ' On leaving the grid, not each row: Mono also raises RowLeave between cells of one row, and
+    ' re-sorting the grid then puts the typed values into other rows.
+    Private Sub grdRdkLM_RowLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdRdkLM.Leave
         grdRdkLM.CommitEdit(CType(0, DataGridViewDataErrorContexts))
         objStructure.CustomResistancefunction.Rd_kLM = getRdkLM(-1)
 

@@ -229,6 +229,10 @@ Partial Public Class frmSDOF
     Private Sub ClearInputsForNewAnalysis()
 
         grdCustomPr.Rows.Clear()
+        ' The chosen types are cleared before the new analysis is made: while one is still set,
+        ' each option change below would apply it (and its pressure history) to the new analysis.
+        cboBlastPressureType.SelectedIndex = -1
+        cboLoadDeformationCurveType.SelectedIndex = -1
         ' A fresh analysis object is created before the controls are reset, because the hysteretic
         ' type, time step, maximum time and initial conditions below are read back from its
         ' defaults.
@@ -343,9 +347,10 @@ Partial Public Class frmSDOF
                 ' The final grid row is never read. Nothing is read unless the grid has at least
                 ' three rows; otherwise an empty list is returned.
                 For rowIndex = 0 To grdRdkLM.RowCount - 2
-                    element.δ = grdRdkLM.Item(0, rowIndex).Value
-                    element.R = grdRdkLM.Item(1, rowIndex).Value
-                    element.kLM = grdRdkLM.Item(2, rowIndex).Value
+                    ' Val: a cell left blank after editing holds "", which a plain conversion rejects.
+                    element.δ = Val(grdRdkLM.Item(0, rowIndex).Value)
+                    element.R = Val(grdRdkLM.Item(1, rowIndex).Value)
+                    element.kLM = Val(grdRdkLM.Item(2, rowIndex).Value)
                     RdkLM.Add(element)
                 Next
             End If
@@ -376,8 +381,8 @@ Partial Public Class frmSDOF
         ReDim Pr(totalIndex, 2)
         i = 0
         For i = 0 To grdCustomPr.RowCount - 2
-            Pr(i, 0) = grdCustomPr.Item(0, i).Value
-            Pr(i, 1) = grdCustomPr.Item(1, i).Value
+            Pr(i, 0) = Val(grdCustomPr.Item(0, i).Value)
+            Pr(i, 1) = Val(grdCustomPr.Item(1, i).Value)
         Next
         Return Pr
     End Function

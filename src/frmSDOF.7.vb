@@ -158,8 +158,9 @@ Partial Public Class frmSDOF
 
     Private Sub grdPI_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles grdPI.CellValidating
         Dim tmpDouble As Double
-        ' The new-entry row is skipped so it can be left blank without blocking the grid.
-        If grdPI.Rows(e.RowIndex).IsNewRow Then Return
+        ' The new-entry row is skipped so it can be left blank without blocking the grid. Only
+        ' when blank: Mono still counts a row being typed into as the new row.
+        If grdPI.Rows(e.RowIndex).IsNewRow AndAlso CStr(e.FormattedValue) = "" Then Return
         If Double.TryParse(e.FormattedValue.ToString, tmpDouble) = False Then
             e.Cancel = True
             MessageBox.Show("Must enter a number in cell at row " & (e.RowIndex + 1).ToString & ".", "Error in input", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -416,7 +417,9 @@ Partial Public Class frmSDOF
                     sbCSV.Append(",")
                 End If
 
-                If objStructure.SDOF.Properties.PressureTimeHistory.GetUpperBound(0) >= 2 Then
+                ' As in the analysis, "None" (or no choice) uses no pressure history; the empty
+                ' cell keeps the loop columns under their headers.
+                If objStructure.SDOF.Properties.PrType >= 0 And objStructure.SDOF.Properties.PrType < 3 AndAlso objStructure.SDOF.Properties.PressureTimeHistory.GetUpperBound(0) >= 2 Then
                     ' The pressure column is filled only where t lies inside the pressure
                     ' history's time range.
                     If tmpSDOFVector.Item(intRows)(0) <= objStructure.SDOF.Properties.PressureTimeHistory(objStructure.SDOF.Properties.PressureTimeHistory.GetUpperBound(0) - 1, 0) Then
@@ -424,6 +427,8 @@ Partial Public Class frmSDOF
                     Else
                         sbCSV.Append(",")
                     End If
+                Else
+                    sbCSV.Append(",")
                 End If
 
                 ' Loop columns are paired with result rows by index, not by time. Rows beyond the
