@@ -26,9 +26,7 @@ Partial Public Class frmCompressionSteelSS
     End Sub
 
     ''' <summary>
-    ''' Rows are (strain, stress) as positive magnitudes with the dynamic increase factors
-    ''' applied. Row 0 is the origin and the last row is a spare zero row, so GetUpperBound(0) is
-    ''' the point count that the plotters and the M-φ analysis read.
+    ''' The same layout as frmTensionSteelSS.getSteelSS: the origin first, a spare zero row last.
     ''' </summary>
     Public Function getSteelSS() As Double(,)
         Dim SteelSS(1, 1) As Double
