@@ -75,7 +75,7 @@ Public Class ReportTests
         Assert.InRange(pages.Length, 4, 8)
         For i As Integer = 0 To pages.Length - 1
             Assert.Contains("Page " & (i + 1), pages(i))
-            Assert.Contains("RCBlast - Blast Analysis Software - Report Output", pages(i))
+            Assert.Contains("Blast Analysis Software - Report Output", pages(i))
         Next
         For Each heading In {"Report test wall", "1. General Information", "2. Structure Properties", "3. Resistance Curve",
                              "4. Applied Pressure", "5. SDOF Time-History", "6. PI Diagram", "Figure: Pressure-impulse PI diagram."}

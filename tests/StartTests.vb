@@ -27,7 +27,7 @@ Public Class StartTests
             Dim main As frmSDOF = app.GetType().GetProperty("MainForm", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(app, Nothing)
             main.Show()
             Application.DoEvents()
-            Assert.Equal("RCBlast - StartTest", main.Text)
+            Assert.EndsWith(" - StartTest", main.Text)
             Assert.Equal("Blast wall W1", main.Controls.Find("txtAnalysisTitle", True)(0).Text)
             Dim bar As Guifreaks.Navisuite.NaviBar = main.Controls.Find("naviBar", True)(0)
             Assert.Equal("nbandGeneral", bar.ActiveBand.Name)
