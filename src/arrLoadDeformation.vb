@@ -18,4 +18,16 @@ Public Class arrLoadDeformation
     Public δneg_max As Double
     Public Rneg_max As Double
     Public δ_residual As Double
+
+    ''' <summary>
+    ''' The increments as tab-separated rows of dmid (mm), R (kN), kLM, Δ (m) and θend (rad), the
+    ''' columns the arching calculator pastes.
+    ''' </summary>
+    Public Function IncrementsAsText() As String
+        Dim CopiedData As New System.Text.StringBuilder
+        For Each rdObjLoadDefmid As ptLoadDeformation In IncrementalResponse
+            CopiedData.AppendLine(rdObjLoadDefmid.d * 1000 & vbTab & rdObjLoadDefmid.R / 1000 & vbTab & rdObjLoadDefmid.kLM & vbTab & rdObjLoadDefmid.Δ & vbTab & rdObjLoadDefmid.MemberResponse(0, 2))
+        Next
+        Return CopiedData.ToString
+    End Function
 End Class

@@ -287,15 +287,11 @@ Public Class frmCustomResistanceCurve
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
-        Dim CopiedData As New Text.StringBuilder
         Dim i As Integer = 0
         Dim rfSelected As arrLoadDeformation = objStructure.BuiltInResistanceFunctions.Find(Function(rf) rf.keyP = Me.tvwMain.SelectedNode.Text)
         If rfSelected Is Nothing Then MsgBox("Run a batch analysis that includes " & Me.tvwMain.SelectedNode.Text & " first.") : Exit Sub
         MsgBox(Me.tvwMain.SelectedNode.Text.ToString & vbCrLf & rfSelected.P.ToString)
-        For Each rdObjLoadDefmid As ptLoadDeformation In rfSelected.IncrementalResponse
-            CopiedData.AppendLine(rdObjLoadDefmid.d * 1000 & vbTab & rdObjLoadDefmid.R / 1000 & vbTab & rdObjLoadDefmid.kLM & vbTab & rdObjLoadDefmid.Δ & vbTab & rdObjLoadDefmid.MemberResponse(0, 2))
-        Next
-        My.Computer.Clipboard.SetText(CopiedData.ToString)
+        My.Computer.Clipboard.SetText(rfSelected.IncrementsAsText())
     End Sub
 
     Private Sub SaveToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveToolStripButton.Click

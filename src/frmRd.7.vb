@@ -566,14 +566,10 @@ Partial Public Class frmRd
 #Region "Form events"
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim CopiedData As New Text.StringBuilder
         'the curve of the hinge selected in the M-θ tree, found by its key
         Dim rf As arrLoadDeformation = objStructure.BuiltInResistanceFunctions.Find(Function(r) tvwMRot.SelectedNode IsNot Nothing AndAlso r.keyP = tvwMRot.SelectedNode.Name)
         If rf Is Nothing Then Exit Sub
-        For Each rdObjLoadDefmid As ptLoadDeformation In rf.IncrementalResponse
-            CopiedData.AppendLine(rdObjLoadDefmid.d * 1000 & vbTab & rdObjLoadDefmid.R / 1000 & vbTab & rdObjLoadDefmid.kLM & vbTab & rdObjLoadDefmid.Δ & vbTab & rdObjLoadDefmid.MemberResponse(0, 2))
-        Next
-        My.Computer.Clipboard.SetText(CopiedData.ToString)
+        My.Computer.Clipboard.SetText(rf.IncrementsAsText())
 
     End Sub
 
