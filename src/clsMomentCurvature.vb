@@ -13,13 +13,14 @@
     Public NumLayers As Integer = 50 'horizontal concrete slices
 
     ''' <summary>
-    ''' Boxed numbers, Nothing until a dialog sets them: the callers test them with Is Nothing and
-    ''' pass them to Math.Round. Loads in N with compression negative, hinge length in m.
+    ''' Boxed numbers: the callers test them with Is Nothing and pass them to Math.Round. The hinge
+    ''' length is Nothing until a dialog sets it; the axial loads start as the 0 their boxes show.
+    ''' Loads in N with compression negative, hinge length in m.
     ''' </summary>
     Public PlasticHingeLength As Object
-    Public MinAxialLoad As Object
-    Public MaxAxialLoad As Object
-    Public NumAxialLoadIncrements As Object
+    Public MinAxialLoad As Object = 0
+    Public MaxAxialLoad As Object = 0
+    Public NumAxialLoadIncrements As Object = 0
 
     ''' <summary>
     ''' Rows of (slice centre y in mm above mid-depth, unconfined width, confined core width), top

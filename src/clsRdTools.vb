@@ -476,7 +476,7 @@ Public Class clsRdTools
                         'Update the pos_ubound value to be the maximum possible value prior to crossing zero displacement
                         pos_upbound = Rd_P(sortIndex(jp)).IncrementalResponse(ip).d
                         'Is the next value in the resistance series working towards the zero level state (0 shortening)
-                        'or does it exceed the stoken maxpos X mark (each point is added once)
+                        'or does it exceed the stoken maxpos X mark
                         If Rd_P(sortIndex(jp)).IncrementalResponse(ip).d >= previous_upperBound And Rd_P(sortIndex(jp)).IncrementalResponse(ip).d <= pos_upbound Or Rd_P(sortIndex(jp)).IncrementalResponse(ip).d > maxposx Then
                             RD_Hydraulic_Jack.IncrementalResponse.Add(Rd_P(sortIndex(jp)).IncrementalResponse(ip))
                         End If
@@ -504,7 +504,8 @@ Public Class clsRdTools
             previous_upperBound = pos_upbound
             pos_upbound = 10000
             hasPosFirst = False
-            neg_upbound = neg_bound
+            ' A curve with no rebound point within its cap leaves the rebound bound as it was.
+            If hasNegFirst Then neg_upbound = neg_bound
             neg_bound = -10000
             hasNegFirst = False
         Next

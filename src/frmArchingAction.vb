@@ -110,12 +110,16 @@ Public Class frmArchingAction
         ' The grid only displays results; input comes from ArchingArray, which is filled by Paste.
         grdArchingAnalysis.Rows.Clear()
 
+        ' Each run starts from the pasted inputs alone: points past the bearing limit keep no results.
+        For Each pt In ArchingArray
+            pt.Δld = 0 : pt.x1 = 0 : pt.Δl = 0 : pt.εb = 0 : pt.Farch = 0 : pt.Fsup = 0
+            pt.xarch = 0 : pt.ld = 0 : pt.March = 0 : pt.Parch = 0 : pt.Ptotal = 0
+        Next
+
         For i = 0 To ArchingArray.Count - 1
             ' Points with θend ≤ 0 are skipped because sin(θend) divides in
             ' CalculateInternalArchForce.
             If ArchingArray(i).θend > 0 Then
-                ' Until the f'c box is left once, ConcreteSS still holds stresses normalised to a
-                ' peak of 1.0.
                 If FindLateralSupportMovement(0.1, ConcreteSS, Val(txtksup.Text), Val(txtMomentCoefficient.Text), Val(txtL.Text), _
                                               Val(txtT.Text), Val(txtb.Text), ArchingArray(i)) Then
                     Exit For

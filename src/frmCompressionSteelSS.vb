@@ -13,17 +13,6 @@ Partial Public Class frmCompressionSteelSS
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
-    Private Sub AddDirtyEvent(ByVal ctrl As Control)
-        For Each c As Control In ctrl.Controls
-            If TypeOf c Is TextBox Then AddHandler DirectCast(c, TextBox).TextChanged, AddressOf SetIsDirty
-            If TypeOf c Is ComboBox Then AddHandler DirectCast(c, ComboBox).TextChanged, AddressOf SetIsDirty
-            If TypeOf c Is DataGridView Then AddHandler DirectCast(c, DataGridView).CellValueChanged, AddressOf SetIsDirty
-            If c.Controls.Count > 0 Then AddDirtyEvent(c)
-        Next
-    End Sub
-    Private Sub SetIsDirty(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        is_Dirty = True
-    End Sub
 
     ''' <summary>
     ''' The same layout as frmTensionSteelSS.getSteelSS: the origin first, a spare zero row last.

@@ -12,16 +12,6 @@ Partial Public Class frmConfinedConcreteSS
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub
-    Private Sub AddDirtyEvent(ByVal ctrl As Control)
-        For Each c As Control In ctrl.Controls
-            If TypeOf c Is TextBox Or TypeOf c Is ComboBox Then AddHandler c.TextChanged, AddressOf SetIsDirty
-            If TypeOf c Is DataGridView Then AddHandler DirectCast(c, DataGridView).CellValueChanged, AddressOf SetIsDirty
-            If c.Controls.Count > 0 Then AddDirtyEvent(c)
-        Next
-    End Sub
-    Private Sub SetIsDirty(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        is_Dirty = True
-    End Sub
     Private Function CheckValues() As Boolean
         Dim Flag As Boolean = True
         Dim ErrorMessage As String = ""
@@ -56,10 +46,7 @@ Partial Public Class frmConfinedConcreteSS
             End If
         End If
 
-        If Flag = False Then
-            MessageBox.Show(ErrorMessage, "Errors detected in input data", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        End If
-        Return Flag
+        Return ShowInputErrors(Flag, ErrorMessage)
     End Function
 
     Private Sub cboType_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboType.SelectedIndexChanged
@@ -112,8 +99,11 @@ Partial Public Class frmConfinedConcreteSS
                 ConcreteSS(0, 1) = -Val(txtDIF_ft.Text) * Val(txtFt.Text)
 
                 ' NSC: fc = f'cc [2x - x^2]^(1 / (1 + 2K)); HSC: fc = f'cc x r / (r - 1 + x^r) with
-                ' r = Ec / (Ec - f'cc / e1); x = strain / e1.
-                Dim r As Double = Ec / (Ec - Fcc / e1)
+                ' r = Ec / (Ec - f'cc / e1), HSC with the unconfined concrete's Ec = 3320 sqrt(f'co) + 6900;
+                ' x = strain / e1.
+                Dim Eco As Double = Ec
+                If HSC Then Eco = 3320 * Math.Sqrt(Fco) + 6900
+                Dim r As Double = Eco / (Eco - Fcc / e1)
                 For ii As Int32 = 0 To 10
                     Dim x As Double = 0.1 * ii
                     ConcreteSS(ii + 1, 0) = x * e1
@@ -219,6 +209,6 @@ Partial Public Class frmConfinedConcreteSS
 
     Private Sub frmConfinedConcreteSS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Hooked after the constructor has filled the controls, so loading does not set is_Dirty.
-        Me.AddDirtyEvent(Me)
+        AddDirtyEvent(Me)
     End Sub
 End Class

@@ -530,8 +530,7 @@ Public Class frmMPhi
         ' The separator goes at index 2 even when the copy-data item was not inserted, so its
         ' place among the built-in items depends on whether any curves exist.
         menuStrip.Items.Insert(2, newSP)
-        ' This relies on the default ZedGraph context menu holding an item keyed "Copy". If there
-        ' is no such item, Item returns Nothing and this line throws.
+        ' ZedGraph's default context menu keys its copy item "copy".
         menuStrip.Items.Item("copy").Text = "Copy image"
     End Sub
 

@@ -44,8 +44,7 @@ Partial Public Class frmSDOF
             menuStrip.Items.Insert(2, toolStripSeparator1)
         End If
 
-        ' This relies on ZedGraph's built-in menu having an item named "Copy". If no item has that
-        ' name, the lookup returns Nothing and setting Text throws.
+        ' ZedGraph's built-in menu keys its copy item "copy".
         menuStrip.Items.Item("copy").Text = "Copy image"
     End Sub
 

@@ -508,9 +508,10 @@ Partial Public Class frmSDOF
 
             sbCSV.Append(vbNewLine)
 
-            'Append the PI series
-            For intRows As Integer = 0 To objStructure.PI.PI_Results.Item(0).PI.Count - 1
+            'Append the PI series; a curve cut short by Stop PI leaves its later cells empty
+            For intRows As Integer = 0 To objStructure.PI.PI_Results.Max(Function(r) r.PI.Count) - 1
                 For intCol As Integer = 0 To objStructure.PI.PI_Results.Count - 1
+                    If intRows >= objStructure.PI.PI_Results.Item(intCol).PI.Count Then sbCSV.Append(",,") : Continue For
                     sbCSV.Append(objStructure.PI.PI_Results.Item(intCol).PI(intRows)(0) & "," & objStructure.PI.PI_Results.Item(intCol).PI(intRows)(1) & ",")
                 Next
                 sbCSV.Append(vbNewLine)

@@ -24,10 +24,6 @@ Partial Class frmSDOF
         Me.SaveAsToolStripButton = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator8 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripButton1 = New System.Windows.Forms.ToolStripButton()
-        Me.HingeWorkbenchToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem("Hinge-based resistance workbench")
-        Me.ArchingActionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem("Arching action calculator")
-        Me.tsbtnTools = New System.Windows.Forms.ToolStripDropDownButton("Tools")
-        Me.tsbtnTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HingeWorkbenchToolStripMenuItem, Me.ArchingActionToolStripMenuItem})
         Me.ToolStripSeparator5 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton()
         Me.RunSDOFToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -69,6 +65,9 @@ Partial Class frmSDOF
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.CheckForUpdatesToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AboutRCBlastToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.tsbtnTools = New System.Windows.Forms.ToolStripDropDownButton()
+        Me.HingeWorkbenchToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ArchingActionToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.toolStripSeparator = New System.Windows.Forms.ToolStripSeparator()
         Me.toolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
@@ -292,7 +291,7 @@ Partial Class frmSDOF
         '
         'tspMain
         '
-        Me.tspMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripButton1, Me.OpenToolStripButton1, Me.SaveToolStripButton1, Me.SaveAsToolStripButton, Me.ToolStripSeparator8, Me.ToolStripButton1, Me.tsbtnTools, Me.ToolStripSeparator5, Me.ToolStripDropDownButton1, Me.ToolStripButton7, Me.ToolStripSeparator10, Me.tsbtnReport, Me.ToolStripSeparator9, Me.HelpToolStripButton1})
+        Me.tspMain.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripButton1, Me.OpenToolStripButton1, Me.SaveToolStripButton1, Me.SaveAsToolStripButton, Me.ToolStripSeparator8, Me.ToolStripButton1, Me.ToolStripSeparator5, Me.ToolStripDropDownButton1, Me.ToolStripButton7, Me.ToolStripSeparator10, Me.tsbtnReport, Me.ToolStripSeparator9, Me.HelpToolStripButton1, Me.tsbtnTools})
         Me.tspMain.LayoutStyle = System.Windows.Forms.ToolStripLayoutStyle.HorizontalStackWithOverflow
         Me.tspMain.Location = New System.Drawing.Point(0, 0)
         Me.tspMain.Name = "tspMain"
@@ -624,6 +623,25 @@ Partial Class frmSDOF
         Me.AboutRCBlastToolStripMenuItem.Name = "AboutRCBlastToolStripMenuItem"
         Me.AboutRCBlastToolStripMenuItem.Size = New System.Drawing.Size(185, 22)
         Me.AboutRCBlastToolStripMenuItem.Text = "About RCBlast"
+        '
+        'tsbtnTools
+        '
+        Me.tsbtnTools.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HingeWorkbenchToolStripMenuItem, Me.ArchingActionToolStripMenuItem})
+        Me.tsbtnTools.Name = "tsbtnTools"
+        Me.tsbtnTools.Size = New System.Drawing.Size(49, 22)
+        Me.tsbtnTools.Text = "Tools"
+        '
+        'HingeWorkbenchToolStripMenuItem
+        '
+        Me.HingeWorkbenchToolStripMenuItem.Name = "HingeWorkbenchToolStripMenuItem"
+        Me.HingeWorkbenchToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.HingeWorkbenchToolStripMenuItem.Text = "Hinge-based resistance workbench"
+        '
+        'ArchingActionToolStripMenuItem
+        '
+        Me.ArchingActionToolStripMenuItem.Name = "ArchingActionToolStripMenuItem"
+        Me.ArchingActionToolStripMenuItem.Size = New System.Drawing.Size(262, 22)
+        Me.ArchingActionToolStripMenuItem.Text = "Arching action calculator"
         '
         'toolStripSeparator
         '

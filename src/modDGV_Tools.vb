@@ -95,7 +95,9 @@ skip:
     ''' <remarks></remarks>
     Public Sub CopyFromDGV(ByRef dgv As DataGridView)
         'Copy to clipboard functionality
-        If (dgv.GetCellCount(DataGridViewElementStates.Selected) > 0) Then
+        ' Mono counts no selected cells in GetCellCount and copies the row header unless told not to.
+        If (dgv.SelectedCells.Count > 0) Then
+            dgv.ClipboardCopyMode = DataGridViewClipboardCopyMode.EnableWithoutHeaderText
             Try
                 Clipboard.SetDataObject(dgv.GetClipboardContent())
             Catch ex As Runtime.InteropServices.ExternalException

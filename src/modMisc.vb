@@ -138,14 +138,14 @@ Public Module modMisc
 
 
     ''' <summary>
-    ''' Displays a neat little Windows 7 balloon tooltip message. Useful for errors.
+    ''' Displays a neat little balloon tooltip message. Useful for errors.
     ''' </summary>
     ''' <param name="sender">The sender object that called the main program.</param>
     ''' <param name="title">Title of tooltip</param>
     ''' <param name="message">Message of tooltip</param>
     ''' <param name="icon">Display icon</param>
     ''' <remarks>
-    ''' Windows(7) only function. Icon values:
+    ''' Icon values:
     ''' 0 - no icon
     ''' 1 - information icon
     ''' 2 - warning icon
@@ -1195,7 +1195,7 @@ Public Module modMisc
                         ' Long histories are cut to the first rows so the kept-together table
                         ' stays short. The full history is still plotted below.
                         If ubound > 15 Then
-                            For i = 0 To 15
+                            For i = 0 To 14
                                 ptext = New iTextSharp.text.Phrase
                                 ptext.Add(New iTextSharp.text.Chunk(Math.Round(obj.SDOF.Properties.CustomPr(i, 0), 2), fontBody))
                                 myTable.AddCell(ptext)

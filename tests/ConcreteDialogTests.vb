@@ -36,9 +36,10 @@ Public Class ConcreteDialogTests
         Dim ss(,) As Double = New frmConfinedConcreteSS(Materials(2, 80, 0.0024, 0.004, 5, 4)).getConcreteSS()
         ' Ec = 3320 x 10 + 6900 = 40100.
         Assert.Equal(-5 / 40100, ss(0, 0), 9)
-        ' r = 40100 / (40100 - 100 / 0.0039) = 2.77336; at x = 0.5: 100 x 0.5r / (r - 1 + 0.5^r) = 72.2371.
+        ' r from the unconfined concrete's Ec = 3320 x sqrt(80) + 6900 = 36594.98:
+        ' r = 36594.98 / (36594.98 - 100 / 0.0039) = 3.34080; at x = 0.5: 100 x 0.5r / (r - 1 + 0.5^r) = 68.4730.
         Assert.Equal(0.00195, ss(6, 0), 9)
-        Assert.Equal(72.2371, ss(6, 1), 4)
+        Assert.Equal(68.473, ss(6, 1), 4)
         Assert.Equal(100, ss(11, 1), 9)
         Assert.Equal(0.016675, ss(12, 0), 9)
         Assert.Equal(85, ss(12, 1), 9)

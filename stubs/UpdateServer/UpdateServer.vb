@@ -30,16 +30,10 @@ Module UpdateServer
                     Loop
                     Console.WriteLine(requestLine)
 
-                    Dim status As String = "405 Method Not Allowed"
-                    Dim body As String = ""
-                    If requestLine IsNot Nothing AndAlso requestLine.StartsWith("GET ") Then
-                        ' The file is read on every request, so a changed version is served at once.
-                        ' It is trimmed, so a final line break does not show in the program's message.
-                        status = "200 OK"
-                        body = System.IO.File.ReadAllText(file).Trim()
-                    End If
-                    Dim bytes() As Byte = Encoding.UTF8.GetBytes(body)
-                    Dim head() As Byte = Encoding.ASCII.GetBytes("HTTP/1.0 " & status & vbCrLf & "Content-Type: text/plain" & vbCrLf &
+                    ' The file is read on every request, so a changed version is served at once.
+                    ' It is trimmed, so a final line break does not show in the program's message.
+                    Dim bytes() As Byte = Encoding.UTF8.GetBytes(System.IO.File.ReadAllText(file).Trim())
+                    Dim head() As Byte = Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Type: text/plain" & vbCrLf &
                                                                 "Content-Length: " & bytes.Length & vbCrLf & "Connection: close" & vbCrLf & vbCrLf)
                     stream.Write(head, 0, head.Length)
                     stream.Write(bytes, 0, bytes.Length)

@@ -18,9 +18,9 @@ Namespace iTextSharp.text.pdf
             Return w
         End Function
 
-        ''' <summary>The height, in points, left above the bottom margin of the current page.</summary>
+        ''' <summary>The current vertical position, in points from the bottom edge of the page.</summary>
         Public Function GetVerticalPosition(ensureNewLine As Boolean) As Single
-            Return Doc.SpaceLeft
+            Return Doc.PageSize.Height - Doc.Y
         End Function
 
         ''' <summary>Nothing left to do: Document.Close has written the PDF.</summary>
@@ -28,7 +28,6 @@ Namespace iTextSharp.text.pdf
         End Sub
     End Class
 
-    ''' <summary>Draws at absolute places on the current page.</summary>
     Public Class PdfContentByte
         Friend Doc As Document
     End Class

@@ -11,7 +11,7 @@ Imports iTextSharp.text.pdf
 Namespace iTextSharp.text
 
     Public Class Element
-        Public Const ALIGN_LEFT As Integer = 0, ALIGN_CENTER As Integer = 1, ALIGN_RIGHT As Integer = 2
+        Public Const ALIGN_CENTER As Integer = 1, ALIGN_RIGHT As Integer = 2
     End Class
 
     Public Class Rectangle
