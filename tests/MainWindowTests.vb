@@ -79,9 +79,7 @@ Public Class MainWindowTests
         Dim f As frmSDOF = NewAnalysis()
         Dim grd As DataGridView = Ctl(Of DataGridView)(f, "grdRdkLM")
         Clipboard.SetText("5" & vbTab & "50" & vbTab & "0.7" & vbCrLf & "-5" & vbTab & "-50" & vbTab & "0.7" & vbCrLf & "0" & vbTab & "0" & vbTab & "0.7")
-        ' Right-clicking the grid makes it the menu's source control (Mono's field).
-        GetType(ContextMenuStrip).GetField("source_control", Flags).SetValue(grd.ContextMenuStrip, grd)
-        grd.ContextMenuStrip.Items("PasteToolStripMenuItem").PerformClick()
+        GridMenu(grd)("PasteToolStripMenuItem").PerformClick()
         Assert.Equal(New Double() {-5, 0, 5}, f.objStructure.CustomResistancefunction.Rd_kLM.Select(Function(p) p.δ).ToArray)
         Assert.Equal("-50", grd.Rows(0).Cells(1).Value.ToString)
         ' Selected rows copied, the grid cleared and the copy pasted give the same rows back.

@@ -3,12 +3,24 @@ Imports System.Windows.Forms
 Public Class ReportTests
     Inherits WindowTests
 
-    ''' <summary>Report > Generate New Report; the text of the PDF's pages, read with pdftotext.</summary>
-    Private Shared Function Report(f As frmSDOF, title As String) As String()
-        ' Opening the written PDF is the desktop's part; with no viewer Mono's error box is answered.
-        Using New Boxes("OK")
-            Run(f, "GenerateNewReportToolStripMenuItem", "My_pdfBGWorker", True)
-        End Using
+    ''' <summary>
+    ''' Report > Generate New Report with the named section items of the Report menu unticked (and
+    ''' ticked again after); the text of the PDF's pages, read with pdftotext.
+    ''' </summary>
+    Private Shared Function Report(f As frmSDOF, title As String, ParamArray unticked As String()) As String()
+        For Each name In unticked
+            Item(f, name).PerformClick()
+        Next
+        Try
+            ' Opening the written PDF is the desktop's part; with no viewer Mono's error box is answered.
+            Using New Boxes("OK")
+                Run(f, "GenerateNewReportToolStripMenuItem", "My_pdfBGWorker", True)
+            End Using
+        Finally
+            For Each name In unticked
+                Item(f, name).PerformClick()
+            Next
+        End Try
         Dim pdf As String = IO.Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "*_" & title & ".pdf", IO.SearchOption.AllDirectories).Single
         Dim text As String() = Pages(pdf)
         IO.File.Delete(pdf)
@@ -42,13 +54,7 @@ Public Class ReportTests
         Run(f, "RunPIToolStripMenuItem", "My_PIBgWorker")
         Dim general As ToolStripMenuItem = CType(Item(f, "GeneralPropertiesToolStripMenuItem"), ToolStripMenuItem)
         Assert.True(general.Checked)
-        general.PerformClick()
-        Dim text As String()
-        Try
-            text = Report(f, title)
-        Finally
-            general.PerformClick()
-        End Try
+        Dim text As String() = Report(f, title, "GeneralPropertiesToolStripMenuItem")
         Dim all As String = String.Join("", text)
         Assert.InRange(text.Length, 3, 8)
         For i As Integer = 0 To text.Length - 1
@@ -77,20 +83,8 @@ Public Class ReportTests
         Ctl(Of ComboBox)(f, "cboBlastPressureType").SelectedIndex = 2
         Dim grd As DataGridView = Ctl(Of DataGridView)(f, "grdCustomPr")
         Clipboard.SetText(String.Join(vbLf, Enumerable.Range(0, 20).Select(Function(i) (2 * i) & vbTab & (300 - 15 * i))) & vbLf)
-        GetType(ContextMenuStrip).GetField("source_control", Flags).SetValue(grd.ContextMenuStrip, grd)
-        grd.ContextMenuStrip.Items("PasteToolStripMenuItem").PerformClick()
-        Dim sections As String() = {"GeneralPropertiesToolStripMenuItem", "StructurePropertiesToolStripMenuItem", "ResistanceCurveToolStripMenuItem"}
-        For Each name In sections
-            Item(f, name).PerformClick()
-        Next
-        Dim text As String()
-        Try
-            text = Report(f, title)
-        Finally
-            For Each name In sections
-                Item(f, name).PerformClick()
-            Next
-        End Try
+        GridMenu(grd)("PasteToolStripMenuItem").PerformClick()
+        Dim text As String() = Report(f, title, "GeneralPropertiesToolStripMenuItem", "StructurePropertiesToolStripMenuItem", "ResistanceCurveToolStripMenuItem")
         Dim rows As String() = text(0).Split(ChrW(10)).Select(Function(l) l.Trim).Where(Function(l) System.Text.RegularExpressions.Regex.IsMatch(l, "^\d+ +\d+$")).ToArray
         Assert.Equal(15, rows.Length)
         Assert.Matches("^28 +90$", rows.Last)

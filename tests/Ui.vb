@@ -86,6 +86,15 @@ Public Module Ui
     End Function
 
     ''' <summary>
+    ''' The items of a grid's context menu as a right-click on the grid opens it: the click makes the
+    ''' grid the menu's source control (Mono's field).
+    ''' </summary>
+    Function GridMenu(grd As DataGridView) As ToolStripItemCollection
+        GetType(ContextMenuStrip).GetField("source_control", Flags).SetValue(grd.ContextMenuStrip, grd)
+        Return grd.ContextMenuStrip.Items
+    End Function
+
+    ''' <summary>
     ''' Holds Shift or Alt down while the action runs. Mono reads Control.ModifierKeys from its X11
     ''' keyboard's key state table (VK_SHIFT 0x10, VK_MENU 0x12).
     ''' </summary>
