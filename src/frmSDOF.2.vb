@@ -31,14 +31,19 @@ Partial Public Class frmSDOF
         'This is run asynchronously 
         dtStart = Date.Now
 
-        Me.UseWaitCursor = True
-        tslblStatus.Text = "PI analysis in progress..."
+        ' The window's controls and graphs are set on the window's thread (Invoke waits for it).
+        Me.Invoke(New MethodInvoker(Sub()
+                                        Me.UseWaitCursor = True
+                                        tslblStatus.Text = "PI analysis in progress..."
+                                    End Sub))
         ' The plotting below runs whether or not the analysis was cancelled.
         Call objStructure.PI.GeneratePI(My_PIBgWorker, e)
 
         'Plot the results
-        gphPI.GraphPane.CurveList.Clear()
-        Call modChart.plotPIDiagram(gphPI, objStructure.PI.PI_Results, False)
+        Me.Invoke(New MethodInvoker(Sub()
+                                        gphPI.GraphPane.CurveList.Clear()
+                                        Call modChart.plotPIDiagram(gphPI, objStructure.PI.PI_Results, False)
+                                    End Sub))
     End Sub
 
     Private Sub My_PIBgWorker_ProgressChanged(ByVal sender As Object, _
@@ -85,16 +90,19 @@ Partial Public Class frmSDOF
     Private Sub My_pdfBGWorker_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles My_pdfBGWorker.DoWork
         Dim pdf_path As String
 
-        tslblStatus.Text = "Generating PDF report..."
-        Try
-            pdf_path = GeneratePDFReport(objStructure, FilePath, My_pdfBGWorker)
-            ' Process.Start opens the PDF with the shell's default handler for that file type.
-            ' Errors from generating or opening end up in the same message box, and the worker
-            ' itself then finishes without an error.
-            Process.Start(pdf_path)
-        Catch ex As System.Exception
-            MsgBox("Error creating or opening PDF document." & vbCrLf & ex.ToString)
-        End Try
+        ' The report's charts are drawn, and its message boxes shown, on the window's thread.
+        Me.Invoke(New MethodInvoker(Sub()
+                                        tslblStatus.Text = "Generating PDF report..."
+                                        Try
+                                            pdf_path = GeneratePDFReport(objStructure, FilePath, My_pdfBGWorker)
+                                            ' Process.Start opens the PDF with the shell's default handler for that file type.
+                                            ' Errors from generating or opening end up in the same message box, and the worker
+                                            ' itself then finishes without an error.
+                                            Process.Start(pdf_path)
+                                        Catch ex As System.Exception
+                                            MsgBox("Error creating or opening PDF document." & vbCrLf & ex.ToString)
+                                        End Try
+                                    End Sub))
 
     End Sub
 
@@ -120,8 +128,10 @@ Partial Public Class frmSDOF
 
         dtStart = Date.Now
 
-        Me.UseWaitCursor = True
-        tslblStatus.Text = "Analysis in progress..."
+        Me.Invoke(New MethodInvoker(Sub()
+                                        Me.UseWaitCursor = True
+                                        tslblStatus.Text = "Analysis in progress..."
+                                    End Sub))
         Call objStructure.SDOF.SDOF_Analysis(My_SDOFBgWorker, e, False)
 
         'Reduce size of results to make plotting faster
@@ -164,9 +174,11 @@ Partial Public Class frmSDOF
         objStructure.SDOF.HystereticLoop = hystereticLoopTemp
 
 
-        gphSDOF.GraphPane.CurveList.Clear()
-        Call modChart.plotSDOFData(gphSDOF, objStructure.SDOF.Results, "SDOF Displacement", 0, 1, False, Color.Red, 3, Drawing2D.DashStyle.Solid, False)
-        Call modChart.plotData(gphRdkLM, objStructure.SDOF.HystereticLoop, "Hysteretic Loop", 0, 1, False, False)
+        Me.Invoke(New MethodInvoker(Sub()
+                                        gphSDOF.GraphPane.CurveList.Clear()
+                                        Call modChart.plotSDOFData(gphSDOF, objStructure.SDOF.Results, "SDOF Displacement", 0, 1, False, Color.Red, 3, Drawing2D.DashStyle.Solid, False)
+                                        Call modChart.plotData(gphRdkLM, objStructure.SDOF.HystereticLoop, "Hysteretic Loop", 0, 1, False, False)
+                                    End Sub))
 
     End Sub
 

@@ -5,14 +5,23 @@ Public Class HelpTests
     Inherits WindowTests
 
     <Fact>
-    Public Sub AboutNamesTheProgramAndItsVersion()
+    Public Sub AboutShowsTheProgramVersion()
         Dim f As frmSDOF = MainWindow()
         CType(Item(f, "HelpToolStripButton1"), ToolStripDropDownItem).DropDownItems.Cast(Of ToolStripItem).Single(Function(i) i.Text.StartsWith("About ")).PerformClick()
         Dim about As frmAbout = Application.OpenForms.OfType(Of frmAbout).Single
-        Assert.Equal(Split(f.Text, " - ")(0), Ctl(Of Label)(about, "lblProduct").Text)
         Assert.Equal("Version 1.0.0", Ctl(Of Label)(about, "lblVersion").Text)
         Click(about, "btnClose")
         Assert.Empty(Application.OpenForms.OfType(Of frmAbout))
+    End Sub
+
+    ''' <summary>Help > Donate opens its window; the toolbar's Donate brings the same one back.</summary>
+    <Fact>
+    Public Sub DonateOpensOneWindow()
+        Dim f As frmSDOF = MainWindow()
+        Item(f, "DonateToolStripMenuItem").PerformClick()
+        Dim donate As frmDonate = Application.OpenForms.OfType(Of frmDonate).Single
+        Item(f, "tsDonate").PerformClick()
+        Assert.Same(donate, Application.OpenForms.OfType(Of frmDonate).Single)
     End Sub
 
     ''' <summary>

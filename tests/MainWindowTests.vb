@@ -118,7 +118,12 @@ Public Class MainWindowTests
         Enter(f, "txtStandoff", "4")
         ' 4 m from 8 kg: Z = 4 / 8^(1/3) = 2.
         Assert.Equal("2.00", Ctl(Of Label)(f, "lblZ").Text)
-        Assert.True(Val(Ctl(Of Label)(f, "lblPosPr").Text.Replace(",", "")) > 0)
+        ' Kingery-Bulmash hemispherical surface burst, metric fits, at ln Z = 0.6931:
+        ' ln Pr = 9.006 - 2.6893 lnZ - 0.6295 lnZ² + 0.1011 lnZ³ + 0.29255 lnZ⁴ + 0.13505 lnZ⁵ + 0.019736 lnZ⁶
+        ' = 6.965, Pr = 1059 kPa; ln(ir / W^(1/3)) = 6.7853 - 1.3466 lnZ + 0.101 lnZ² - 0.01123 lnZ³
+        ' = 5.897, ir = 364 kPa·ms/kg^(1/3), Ir = 364 · 8^(1/3) = 728 kPa·ms.
+        Assert.InRange(CDbl(Ctl(Of Label)(f, "lblPosPr").Text), 1059 * 0.97, 1059 * 1.03)
+        Assert.InRange(CDbl(Ctl(Of Label)(f, "lblPosIr").Text), 728 * 0.97, 728 * 1.03)
         Assert.Equal(31, Graph(f, "gphPr").CurveList("Applied Pressure").Points.Count)
         ' A custom time-history is drawn from its grid, a blank cell read as zero.
         Ctl(Of ComboBox)(f, "cboBlastPressureType").SelectedIndex = 2
@@ -185,10 +190,8 @@ Public Class MainWindowTests
         Ctl(Of DataGridView)(f, "grdPI").Rows.Add("40")
         Item(f, "RunPIToolStripMenuItem").PerformClick()
         Dim curves As List(Of clsPI_Curve) = f.objStructure.PI.PI_Results
-        While curves(1).PI.Count = 0
-            Threading.Thread.Sleep(5)
-        End While
-        Run(f, "StopPIToolStripMenuItem", "My_PIBgWorker", True)
+        WaitFor(Function() curves(1).PI.Count > 0)
+        Run(f, "StopPIToolStripMenuItem", "My_PIBgWorker")
         Dim stopped As Integer = curves(1).PI.Count
         Assert.InRange(stopped, 1, 17)
         IO.File.Delete(path)

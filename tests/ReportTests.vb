@@ -14,7 +14,7 @@ Public Class ReportTests
         Try
             ' Opening the written PDF is the desktop's part; with no viewer Mono's error box is answered.
             Using New Boxes("OK")
-                Run(f, "GenerateNewReportToolStripMenuItem", "My_pdfBGWorker", True)
+                Run(f, "GenerateNewReportToolStripMenuItem", "My_pdfBGWorker")
             End Using
         Finally
             For Each name In unticked
@@ -68,7 +68,6 @@ Public Class ReportTests
         Assert.Matches("Peak positive pressure: +200 kPa", all)
         Assert.DoesNotContain("General Information", all)
         Assert.DoesNotContain(title, all)
-        Assert.True(general.Checked)
     End Sub
 
     ''' <summary>

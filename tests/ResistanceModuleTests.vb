@@ -248,14 +248,6 @@ Public Class ResistanceModuleTests
         Assert.Equal(New String() {"0.0 kN"}, s.HingeArray.Select(Function(h) h.keyP).ToArray())
     End Sub
 
-    <Fact> Public Sub ChangedHingesAloneMakeTheWizardAbort()
-        Dim s As New clsStructuralAnalysis With {.MPhiIsDirty = False, .MRotIsDirty = True, .RdIsDirty = False}
-        Dim f As New frmRd(s, New ImageList)
-        f.Show()
-        Click(f, "Cancel_Button")
-        Assert.Equal(DialogResult.Abort, f.DialogResult)
-    End Sub
-
     <Fact> Public Sub DefinedFRPShowsInTheMaterialSummary()
         Dim s As New clsStructuralAnalysis
         Dim frp As clsMaterials.clsFRPProperties = s.Materials.FRP

@@ -55,26 +55,23 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' Clicks a menu item that starts one of the window's workers and lets the worker finish. The
-    ''' SDOF and PI workers draw on the window's graphs, so the window is not repainted until their
-    ''' DoWork is over; the report's needs the window's messages handled (pump).
+    ''' Clicks a menu item that starts one of the window's workers and handles the window's messages
+    ''' until the worker is done: its DoWork sets the window's controls through Invoke.
     ''' </summary>
-    Sub Run(f As Form, name As String, worker As String, Optional pump As Boolean = False)
+    Sub Run(f As Form, name As String, worker As String)
         Dim w As System.ComponentModel.BackgroundWorker = CType(f.GetType.GetField("_" & worker, Flags).GetValue(f), System.ComponentModel.BackgroundWorker)
-        Dim done As New Threading.ManualResetEvent(False)
-        Dim signal As System.ComponentModel.DoWorkEventHandler = Sub() done.Set()
-        AddHandler w.DoWork, signal
-        Try
-            Item(f, name).PerformClick()
-            If w.IsBusy And Not pump Then done.WaitOne(120000)
-            Dim until As Date = Date.Now.AddSeconds(120)
-            While w.IsBusy And Date.Now < until
-                Application.DoEvents()
-            End While
+        Item(f, name).PerformClick()
+        WaitFor(Function() Not w.IsBusy)
+    End Sub
+
+    ''' <summary>Handles the window's messages until the condition holds, for at most 120 s.</summary>
+    Sub WaitFor(condition As Func(Of Boolean))
+        Dim until As Date = Date.Now.AddSeconds(120)
+        While Not condition() And Date.Now < until
             Application.DoEvents()
-        Finally
-            RemoveHandler w.DoWork, signal
-        End Try
+            Threading.Thread.Sleep(1)
+        End While
+        Application.DoEvents()
     End Sub
 
     ''' <summary>The items of a graph's context menu as a right-click opens it.</summary>
@@ -190,6 +187,8 @@ Public Module Ui
         Dim app As Object = GetType(frmSDOF).Assembly.GetType("WindowsApplication1.My.MyProject") _
             .GetProperty("Application", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing, Nothing)
         app.GetType().GetProperty("InternalCommandLine", Flags).SetValue(app, New ObjectModel.ReadOnlyCollection(Of String)(New String() {}), Nothing)
+        ' A worker's access to the window from its own thread then throws, and its job fails.
+        Control.CheckForIllegalCrossThreadCalls = True
         Dim f As New frmSDOF
         f.Show()
         Application.DoEvents()
