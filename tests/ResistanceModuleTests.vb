@@ -219,6 +219,17 @@ Public Class ResistanceModuleTests
         Assert.Equal(jack.Count, jack.Distinct().Count())
         Assert.Equal(1, jack.Where(Function(p) p.d = 0).Count())
         Assert.True(jack.Max(Function(p) p.d) > 0 And jack.Min(Function(p) p.d) < 0)
+        ' The jack holds -400 kN until the member's curvature shortening Δ passes its axial shortening
+        ' under that load, L·400 kN/(Ec·Ac + Es·As) = 4 m·400000/(28500·150000 + 200000·2100) =
+        ' 0.34 mm (Ec = 5.7 MPa/0.0002, the concrete table's first segment), then lets go. So each
+        ' side is the -400 kN curve's points up to that shortening, then the 0 kN curve's beyond them.
+        Dim cap As Double = 4 * 400000 / (28500.0 * 150000 + 200000.0 * 2100)
+        Dim held As List(Of ptLoadDeformation) = rf(2).IncrementalResponse.Where(Function(p) p.d <> 0 And p.Δ <= cap).ToList()
+        Dim dIn As Double = held.Max(Function(p) p.d), dOut As Double = held.Min(Function(p) p.d)
+        Assert.True(dIn > 0 And dOut < 0)
+        Dim expected As IEnumerable(Of ptLoadDeformation) = held.Concat(rf(1).IncrementalResponse.Where(Function(p) p.d > dIn Or p.d < dOut))
+        Assert.Equal(expected.OrderBy(Function(p) p.d).Select(Function(p) (p.d, p.R)),
+                     jack.Where(Function(p) p.d <> 0).Select(Function(p) (p.d, p.R)))
         Dim lst As ListBox = Ctl(Of ListBox)(f, "lstRd")
         Assert.Equal(3, lst.Items.Count)
         Assert.Equal(1, Ctl(Of ComboBox)(f, "cboLoadDeformationCurveType").SelectedIndex)
@@ -236,24 +247,80 @@ Public Class ResistanceModuleTests
         Assert.Equal(0, Graph(f, "gphRdkLM").CurveList.Count)
     End Sub
 
-    ''' <summary>Compression membrane action hides the axial load boxes and runs from its own step.</summary>
-    <Fact> Public Sub ArchingAnalysisGeneratesWithoutTheAxialLoadBoxes()
+    ''' <summary>
+    ''' Compression membrane action (its button, the supports' axial stiffness in its box) hides the
+    ''' axial load boxes and runs one curve at the initial load; the last step puts first the
+    ''' flexural curve with the arch's resistance added.
+    ''' </summary>
+    <Fact> Public Sub ArchingAnalysisAddsTheArchToTheFlexuralCurve()
         Dim s As clsStructuralAnalysis = Beam()
-        s.AnalysisType = 4 : s.AxialSupportStiffness = 100
         Dim f As New frmRd(s, New ImageList)
         f.Show()
+        Ctl(Of RadioButton)(f, "rdoCMA").Checked = True
         Assert.False(Ctl(Of TextBox)(f, "txtEndAxialLoad").Visible)
+        Enter(f, "txtksup", "100")
         Click(f, "OK_Button")
         GenerateMPhi(f)
         Assert.Equal(New String() {"0.0 kN"}, s.HingeArray.Select(Function(h) h.keyP).ToArray())
+        Click(f, "OK_Button")
+        PickYieldPoints(f)
+        Click(f, "OK_Button")
+        Dim rf As List(Of arrLoadDeformation) = s.BuiltInResistanceFunctions
+        Assert.Equal(New String() {"0.0 kN with compression membrane arching", "0.0 kN"}, rf.Select(Function(r) r.keyP).ToArray())
+        ' At first yield (picked at the knee: φy = 0.00621 1/m) the beam is elastic: end rotation
+        ' θ = φy·L/4 = 0.00621, dmid = φy·L²/12 = 8.28 mm, end shortening Δps = (4/15)·θ²·L =
+        ' 0.041 mm. The arch runs from x1 = (Δld + Δps/2)/sin θ to mid-depth, its strain rising to
+        ' εb = 2·(250 − x1)·tan θ/L; on the parabola 30·(2r − r²) MPa, r = ε/0.002, it carries
+        ' Farch = 300·(250 − x1)·30·(r − r²/3) at r = εb/0.002, acting at xarch = x1 + (250 − x1)·
+        ' (2r/3 − r²/4)/(r − r²/3). The supports push back ksup·Δld: Farch = 100 kN/mm·Δld holds at
+        ' Δld = 0.996 mm (x1 = 163.6 mm, r = 0.134): Farch = 99.6 kN, xarch = 220.9 mm. Its moment
+        ' over the lever 2·xarch − dmid = 433.5 mm, 43.2 kN·m, adds 4M/L = 43.2 kN to the point
+        ' load. 3 %: the code's 11 strips on the tabulated parabola (under 0.5 %) and a neighbouring
+        ' knee row picked (φy moves 1.2 % a row, the arch about as much).
+        Dim i As Integer = rf(1).IncrementalResponse.FindIndex(Function(p) p.d > 0)
+        Assert.Equal(rf(1).ResistanceFunction(i, 0), rf(0).ResistanceFunction(i, 0))
+        Assert.InRange(rf(0).ResistanceFunction(i, 1) - rf(1).ResistanceFunction(i, 1), 43.2 * 0.97, 43.2 * 1.03)
     End Sub
 
-    <Fact> Public Sub DefinedFRPShowsInTheMaterialSummary()
-        Dim s As New clsStructuralAnalysis
-        Dim frp As clsMaterials.clsFRPProperties = s.Materials.FRP
-        frp.ElasticModulus = 200 : frp.DIF_ElasticModulus = 1 : frp.RuptureStress = 2800 : frp.DIF_RuptureStress = 1 : frp.DebondingStrain = 0.004
-        frp.ssFRP = New frmFRPSS(frp).getFRPSS()
+    ''' <summary>
+    ''' FRP debonding with a 1 x 300 mm strip on the soffit and its material typed into the FRP
+    ''' dialog (Materials > FRP): Generate runs the section with the strip and without it, and the
+    ''' bonded curve ends where the strip reaches the debonding strain.
+    ''' </summary>
+    <Fact> Public Sub FRPDebondingEndsTheBondedCurveAtTheDebondingStrain()
+        Dim s As clsStructuralAnalysis = Beam()
+        s.EBFRP.EBFRP.Add(New Double() {-250, 1, 300})
         Dim f As New frmRd(s, New ImageList)
+        f.Show()
+        Ctl(Of RadioButton)(f, "rdoFRPDebonding").Checked = True
+        Click(f, "OK_Button")
+        WhileOpen(Of frmFRPSS)(Sub() Item(f, "FRPToolStripMenuItem").PerformClick(),
+            Sub(d)
+                Enter(d, "txtElasticModulus", "200")
+                Enter(d, "txtDIF_Ef", "1")
+                Enter(d, "txtRuptureStress", "2800")
+                Enter(d, "txtDIF_Ffrpu", "1")
+                Enter(d, "txtDebondingStrain", "0.004")
+                Click(d, "OK_Button")
+            End Sub)
         Assert.Equal("Linear elastic", Ctl(Of Control)(f, "lblFRPModel").Text)
+        GenerateMPhi(f)
+        Assert.Equal(New String() {"0.0 kN with FRP", "0.0 kN without FRP (debonded)"}, s.HingeArray.Select(Function(h) h.keyP).ToArray())
+        Dim h0 As clsHingeProperty = s.HingeArray(0)
+        Assert.StartsWith("FRP debonding", h0.PositiveFailureString)
+        ' Rupture, 2800 MPa/200 GPa = 0.014, comes after debonding at 0.004. The last point is a
+        ' top strain step (0.00001) short of the soffit passing 0.004.
+        Dim last As Double() = CType(h0.MPhi_Positive(h0.MPhi_Positive.Count - 1), Double())
+        Assert.InRange(last(1), 0.0039, 0.004)
+        ' Strain compatibility at 0.004 on the soffit: neutral axis c = 140 mm, φ = 0.004/(500 − 140)
+        ' mm = 0.0111 1/m; top at 0.00156 (r = 0.78 of εo 0.002), bars at 0.0034 (yielded, 1500·400
+        ' = 600 kN) and 0.0010 (600·200 = 120 kN); strip 300·0.004·200 GPa = 240 kN; concrete
+        ' 300·140·30·(r − r²/3) = 726 kN, 0.36·c = 51 mm below the top; cracked concrete's tension
+        ' 3 MPa over 11 mm, 5 kN: ΣF = 726 + 120 − 600 − 240 − 5 ≈ 0. About mid-depth M = 0.25·240 +
+        ' 0.2·(600 + 120) + 0.199·726 − 0.106·5 = 348 kN·m = 348000 N·m. The step short of 0.004
+        ' (2.5 % at most, checked above) lowers φ as much and M, flat past yield, under 1 %; the
+        ' 10 mm slices add well under 1 %.
+        Assert.InRange(last(2), 348000 * 0.98, 348000 * 1.02)
+        Assert.InRange(last(3), 0.0111 * 0.97, 0.0111 * 1.03)
     End Sub
 End Class
