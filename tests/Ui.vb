@@ -230,7 +230,9 @@ End Module
 
 ''' <summary>
 ''' A test class whose tests open windows: every window still open after a test is disposed (a
-''' shown window left to the finalizer at exit throws there under Mono).
+''' shown window left to the finalizer at exit throws there under Mono). The fonts that the
+''' windows leave are then finalized at once, while nothing draws: libgdiplus frees them through
+''' fontconfig, which is not safe beside another thread's use of it (seen: a double free).
 ''' </summary>
 Public MustInherit Class WindowTests
     Implements IDisposable
@@ -239,5 +241,7 @@ Public MustInherit Class WindowTests
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             f.Dispose()
         Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
     End Sub
 End Class
