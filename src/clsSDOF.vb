@@ -219,18 +219,19 @@ Public Class clsSDOF
                    FINISHED = True
 
             ' NaN fails every comparison below, so without this check a diverged solution would
-            ' run on to MaxTime.
+            ' run on to MaxTime. A failure's box is shown on the windows' thread (this runs on the
+            ' worker's); Invoke waits until it is answered.
             If Double.IsNaN(u1) Then
-                If Not PI Then MessageBox.Show("Structure failed on inbound thrust - maximum inbound displacement exceeded @ " & (u1 * 1000).ToString("n0") & " mm at time " & results(0).ToString("n0") & " ms.", "SDOF Analysis Terminated", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                If Not PI Then Application.OpenForms(0).Invoke(New MethodInvoker(Sub() MessageBox.Show("Structure failed on inbound thrust - maximum inbound displacement exceeded @ " & (u1 * 1000).ToString("n0") & " mm at time " & results(0).ToString("n0") & " ms.", "SDOF Analysis Terminated", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)))
                 FINISHED = True
             End If
 
             If u1 * 1000 > maxcount Then
-                If Not PI Then MessageBox.Show("Structure failed on inbound (positive) thrust - maximum inbound displacement exceeded @ " & (u1 * 1000).ToString("n0") & " mm at time " & results(0).ToString("n0") & " ms.", "SDOF Analysis Terminated", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                If Not PI Then Application.OpenForms(0).Invoke(New MethodInvoker(Sub() MessageBox.Show("Structure failed on inbound (positive) thrust - maximum inbound displacement exceeded @ " & (u1 * 1000).ToString("n0") & " mm at time " & results(0).ToString("n0") & " ms.", "SDOF Analysis Terminated", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)))
                 FINISHED = True
 
             ElseIf u1 * 1000 < maxcount_neg Then
-                If Not PI Then MessageBox.Show("Structure failed on rebound (negative) thrust - maximum rebound displacement exceeded @ " & (u1 * 1000).ToString("n0") & " mm at time " & results(0).ToString("n0") & " ms.", "SDOF Analysis Terminated", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                If Not PI Then Application.OpenForms(0).Invoke(New MethodInvoker(Sub() MessageBox.Show("Structure failed on rebound (negative) thrust - maximum rebound displacement exceeded @ " & (u1 * 1000).ToString("n0") & " mm at time " & results(0).ToString("n0") & " ms.", "SDOF Analysis Terminated", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)))
                 FINISHED = True
             End If
 

@@ -150,6 +150,30 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub SdofRunStopsAtTheMembersFailureWithItsBox()
+        Dim f As frmSDOF = NewAnalysis(False)
+        Enter(f, "txtMass", "1000")
+        Dim grd As DataGridView = Ctl(Of DataGridView)(f, "grdRdkLM")
+        For Each row As DataGridViewRow In grd.Rows
+            If Not row.IsNewRow Then row.Cells(2).Value = "1"
+        Next
+        Raise(grd, "OnLeave", EventArgs.Empty)
+        Ctl(Of ComboBox)(f, "cboBlastPressureType").SelectedIndex = 0
+        Enter(f, "txtPeakPosPr", "1000")
+        Enter(f, "txtPosDuration", "20")
+        Using boxes As New Boxes("OK")
+            Run(f, "RunSDOFToolStripMenuItem", "My_SDOFBgWorker")
+            Assert.Equal({"Structure failed on inbound (positive) thrust - maximum inbound displacement exceeded @ 101 mm at time 18 ms."}, boxes.Texts)
+        End Using
+        ' The last step kept is the one before the curve's end (100 mm) is passed.
+        Dim results As List(Of Double()) = f.objStructure.SDOF.Results
+        Assert.Equal(179, results.Count)
+        Assert.Equal(17.8, results.Last()(0), 6)
+        Assert.InRange(results.Last()(1), 99, 100)
+        Assert.StartsWith("Analysis successfully completed", Ctl(Of StatusStrip)(f, "stsMain").Items("tslblStatus").Text)
+    End Sub
+
+    <Fact>
     Public Sub PIDiagramRunsForEachTarget()
         Dim f As frmSDOF = NewAnalysis()
         Hysteresis(f)
