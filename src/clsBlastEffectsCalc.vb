@@ -1570,9 +1570,9 @@
             bp.td_neg = Linterp_Standard_Binary_Search(NegativePhaseDuration, 0, 1, bp.Z, NUMNEGATIVEROWS) * (ChargeMass ^ (1 / 3))
         Else
             bp.chkNegZ = False
-            ' strWarnings is assigned and not appended to, so it holds the message from the last
-            ' check that failed.
-            bp.strWarnings = "Range to predict negative phase for this TNT charge weight should be in the range of " & CStr((lowerNegZ * ChargeMass ^ (1 / 3)).ToString("n1")) & " m and " & CStr((upperNegZ * ChargeMass ^ (1 / 3)).ToString("n1")) & " m."
+            ' strWarnings is assigned here only when the positive check passed, so a failed
+            ' positive check keeps its own message.
+            If bp.chkPosZ Then bp.strWarnings = "Range to predict negative phase for this TNT charge weight should be in the range of " & CStr((lowerNegZ * ChargeMass ^ (1 / 3)).ToString("n1")) & " m and " & CStr((upperNegZ * ChargeMass ^ (1 / 3)).ToString("n1")) & " m."
         End If
 
         ' Pr takes one of three shapes: 32 rows when both phases are in range, 17 rows when only
