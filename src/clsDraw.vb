@@ -47,13 +47,15 @@
 
         ' Axis labels sit just inside the right end of the x axis and at the top of the y axis,
         ' offset by 1.1 times the text size.
-        myDx = myGraphics.MeasureString("x", New System.Drawing.Font("System", 15)).Width
-        myDy = myGraphics.MeasureString("x", New System.Drawing.Font("System", 15)).Height
-        myGraphics.DrawString("x", New System.Drawing.Font("System", 15), New System.Drawing.SolidBrush(System.Drawing.Color.Black), x0 * 2 - myDx * 1.1, y0 - myDy * 1.1)
+        Using axisFont As New System.Drawing.Font("System", 15), axisBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
+            myDx = myGraphics.MeasureString("x", axisFont).Width
+            myDy = myGraphics.MeasureString("x", axisFont).Height
+            myGraphics.DrawString("x", axisFont, axisBrush, x0 * 2 - myDx * 1.1, y0 - myDy * 1.1)
 
-        myDx = myGraphics.MeasureString("y", New System.Drawing.Font("System", 15)).Width
-        myDy = myGraphics.MeasureString("y", New System.Drawing.Font("System", 15)).Height
-        myGraphics.DrawString("y", New System.Drawing.Font("System", 15), New System.Drawing.SolidBrush(System.Drawing.Color.Black), x0 - myDx * 1.1, myDy * -0.25)
+            myDx = myGraphics.MeasureString("y", axisFont).Width
+            myDy = myGraphics.MeasureString("y", axisFont).Height
+            myGraphics.DrawString("y", axisFont, axisBrush, x0 - myDx * 1.1, myDy * -0.25)
+        End Using
         '#############################################################################
         '##########                       DRAW CROSS SECTION                ##########
         '#############################################################################
@@ -80,12 +82,14 @@
                 Pen = New Drawing.Pen(System.Drawing.Color.Black, 0.5)
                 myGraphics.FillRectangle(Drawing.Brushes.LightGray, concreteRec)
                 myGraphics.DrawRectangle(Pen, concreteRec)
+                Pen.Dispose()
                 ' The confined core is painted after the full row so its darker fill lies on top.
                 If XS.CircularXS.Confined Then
                     concreteRec = New Rectangle(x0 - 0.5 * scale * concrete_pts(i, 2), y0 - scale * (concrete_pts(i, 0) + myY / 2), scale * concrete_pts(i, 2), scale * myY)
                     Pen = New Drawing.Pen(System.Drawing.Color.Black, 0.5)
                     myGraphics.FillRectangle(Drawing.Brushes.DarkGray, concreteRec)
                     myGraphics.DrawRectangle(Pen, concreteRec)
+                    Pen.Dispose()
                 End If
             Next
 
@@ -125,11 +129,13 @@
                 Pen = New Drawing.Pen(System.Drawing.Color.Black, 0.5)
                 myGraphics.FillRectangle(Drawing.Brushes.LightGray, concreteRec)
                 myGraphics.DrawRectangle(Pen, concreteRec)
+                Pen.Dispose()
                 If XS.RectangularXS.Confined Then
                     concreteRec = New Rectangle(x0 - 0.5 * scale * concrete_pts(i, 2), y0 - scale * (concrete_pts(i, 0) + myY / 2), scale * concrete_pts(i, 2), scale * myY)
                     Pen = New Drawing.Pen(System.Drawing.Color.Black, 0.5)
                     myGraphics.FillRectangle(Drawing.Brushes.DarkGray, concreteRec)
                     myGraphics.DrawRectangle(Pen, concreteRec)
+                    Pen.Dispose()
                 End If
             Next
         End If
@@ -177,13 +183,15 @@
         myGraphics.DrawLine(Pen, 0, CSng(y0), panel.Width, CSng(y0))
         myGraphics.DrawLine(Pen, CSng(x0), 0, CSng(x0), panel.Height)
 
-        myDx = myGraphics.MeasureString("x", New System.Drawing.Font("System", 15)).Width
-        myDy = myGraphics.MeasureString("x", New System.Drawing.Font("System", 15)).Height
-        myGraphics.DrawString("x", New System.Drawing.Font("System", 15), New System.Drawing.SolidBrush(System.Drawing.Color.Black), x0 * 2 - myDx * 1.1, y0 - myDy * 1.1)
+        Using axisFont As New System.Drawing.Font("System", 15), axisBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
+            myDx = myGraphics.MeasureString("x", axisFont).Width
+            myDy = myGraphics.MeasureString("x", axisFont).Height
+            myGraphics.DrawString("x", axisFont, axisBrush, x0 * 2 - myDx * 1.1, y0 - myDy * 1.1)
 
-        myDx = myGraphics.MeasureString("y", New System.Drawing.Font("System", 15)).Width
-        myDy = myGraphics.MeasureString("y", New System.Drawing.Font("System", 15)).Height
-        myGraphics.DrawString("y", New System.Drawing.Font("System", 15), New System.Drawing.SolidBrush(System.Drawing.Color.Black), x0 - myDx * 1.1, myDy * -0.25)
+            myDx = myGraphics.MeasureString("y", axisFont).Width
+            myDy = myGraphics.MeasureString("y", axisFont).Height
+            myGraphics.DrawString("y", axisFont, axisBrush, x0 - myDx * 1.1, myDy * -0.25)
+        End Using
 
         If XS.SectionType = 1 Then 'this is a circular section
             If XS.CircularXS.UnconfinedDiameter > XS.CircularXS.ConfinedDiameter Then
@@ -226,6 +234,7 @@
         '#############################################################################
         Call DrawEBFRP(myGraphics, FRP, scale, x0, y0)
 
+        myGraphics.Dispose()
         ' The caller receives the bitmap and must dispose of it.
         Return myBitmap
     End Function
@@ -260,13 +269,15 @@
         myGraphics.DrawLine(Pen, 0, CSng(y0), panel.Width, CSng(y0))
         myGraphics.DrawLine(Pen, CSng(x0), 0, CSng(x0), panel.Height)
 
-        myDx = myGraphics.MeasureString("x", New System.Drawing.Font("System", 15)).Width
-        myDy = myGraphics.MeasureString("x", New System.Drawing.Font("System", 15)).Height
-        myGraphics.DrawString("x", New System.Drawing.Font("System", 15), New System.Drawing.SolidBrush(System.Drawing.Color.Black), x0 * 2 - myDx * 1.1, y0 - myDy * 1.1)
+        Using axisFont As New System.Drawing.Font("System", 15), axisBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
+            myDx = myGraphics.MeasureString("x", axisFont).Width
+            myDy = myGraphics.MeasureString("x", axisFont).Height
+            myGraphics.DrawString("x", axisFont, axisBrush, x0 * 2 - myDx * 1.1, y0 - myDy * 1.1)
 
-        myDx = myGraphics.MeasureString("y", New System.Drawing.Font("System", 15)).Width
-        myDy = myGraphics.MeasureString("y", New System.Drawing.Font("System", 15)).Height
-        myGraphics.DrawString("y", New System.Drawing.Font("System", 15), New System.Drawing.SolidBrush(System.Drawing.Color.Black), x0 - myDx * 1.1, myDy * -0.25)
+            myDx = myGraphics.MeasureString("y", axisFont).Width
+            myDy = myGraphics.MeasureString("y", axisFont).Height
+            myGraphics.DrawString("y", axisFont, axisBrush, x0 - myDx * 1.1, myDy * -0.25)
+        End Using
         '#############################################################################
         '##########                       DRAW CROSS SECTION                ##########
         '#############################################################################
