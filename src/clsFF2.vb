@@ -233,8 +233,7 @@ Public Class clsFF2
             End If
         Next
 
-        ' The zero origin reuses the first point's kLM, so Response must already hold a point or
-        ' Response(0) throws.
+        ' The zero origin reuses the first point's kLM when Response already holds a point.
         ptResponseNext = New ptLoadDeformation
         ' resultsArr here holds only the node positions in column 0.
         ptResponseNext.MemberResponse = resultsArr
@@ -242,7 +241,7 @@ Public Class clsFF2
         ptResponseNext.R = 0
         ptResponseNext.x = 0
         ptResponseNext.d = 0.0
-        ptResponseNext.kLM = Response(0).kLM
+        If Response.Count > 0 Then ptResponseNext.kLM = Response(0).kLM
         ptResponseNext.Δ = 0
 
         Response.Insert(0, ptResponseNext)
