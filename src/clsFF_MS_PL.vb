@@ -255,15 +255,14 @@ Public Class clsFF_MS_PL
         Next
 
 
-        ' The zero origin reuses the first point's kLM, so Response must already hold a point or
-        ' Response(0) throws.
+        ' The zero origin reuses the first point's kLM when Response already holds a point.
         ptResponseNext = New ptLoadDeformation
         ptResponseNext.MemberResponse = resultsArr
         ptResponseNext.w = 0
         ptResponseNext.R = 0
         ptResponseNext.x = 0
         ptResponseNext.d = 0.0
-        ptResponseNext.kLM = Response(0).kLM
+        If Response.Count > 0 Then ptResponseNext.kLM = Response(0).kLM
         ptResponseNext.Δ = 0
 
         Response.Insert(0, ptResponseNext)
@@ -315,7 +314,7 @@ Public Class clsFF_MS_PL
         kp = mX / θ_guess_p
         d = θ_guess_p
 
-        b = (wn * L * 0.25 / kp - kspn * θ_cur_n / kp - (wn * L ^ 2 / 16 / EI / EI - kspn * θ_cur_n * 0.5 / EI / EI)) / EI
+        b = (wn * L * 0.25 / kp - kspn * θ_cur_n / kp - (wn * L ^ 2 / 16 / EI / EI - kspn * θ_cur_n * L * 0.5 / EI / EI)) / EI
 
 
         a = 0
