@@ -65,6 +65,7 @@ Public Class clsPi
             temp_res_point.kLM = SDOF.Properties.ResistanceCurve.Rd_kLM(SDOF.Properties.ResistanceCurve.Rd_kLM.Count - 1).kLM
         End If
         SDOF.Properties.ResistanceCurve.Rd_kLM.Insert(SDOF.Properties.ResistanceCurve.Rd_kLM.Count, temp_res_point)
+        Try
 
         ' Picks the first point at exactly δ = 0. If none matches, the index stays 0, which is the
         ' inserted far-negative point.
@@ -100,7 +101,7 @@ Public Class clsPi
             'update global progress
             bgworker.ReportProgress((1 + 18 * (i_PI - 1)) / (n_PI * 18) * 100)
             ' On cancellation the method returns at once. Points already added stay in
-            ' PI_curve.PI, and the inserted points stay in the resistance curve.
+            ' PI_curve.PI, and the inserted points are removed from the resistance curve on return.
             If ThreadCancelled(bgworker, e) Then Return
 
             'Stage 1 search results:
@@ -187,6 +188,11 @@ Public Class clsPi
 
         Next
 
+        Finally
+            ' Restore the resistance curve to its original points
+            SDOF.Properties.ResistanceCurve.Rd_kLM.RemoveAt(SDOF.Properties.ResistanceCurve.Rd_kLM.Count - 1)
+            SDOF.Properties.ResistanceCurve.Rd_kLM.RemoveAt(0)
+        End Try
     End Sub
 
     ''' <summary>
