@@ -249,6 +249,7 @@ Public Class clsResistanceCurve
         Me.Ry_pos = Linterp_Standard_Binary_Search_R(Rd_kLM, _δy_pos)
         Me._δy_neg = dy_neg
         Me.Ry_neg = Linterp_Standard_Binary_Search_R(Rd_kLM, _δy_neg)
+        _unloadingstiffness = ustiffness
     End Sub
 
     Public Function getkLM(ByVal d As Double) As Double
