@@ -234,7 +234,7 @@ Public Class clsSS
             ' The stored values use w_UM, which holds the converged w after the last shift. d is
             ' the deflection at node 10, where x = L2.
             dwl = New ptLoadDeformation
-            dwl.MemberResponse = UB
+            dwl.MemberResponse = UB.Clone()
             dwl.w = w_UM
             dwl.R = w_UM * L
             dwl.x = UB(10, 0)
