@@ -48,6 +48,12 @@ Public Class frmAddEditHinge
 
     End Sub
 
+    Private Sub frmAddEditHinge_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
+        ' Drawn once the grids hold their rows and the blank new-entry row, as after each edit.
+        plotData(gphPositiveHinge, getHingeProperties(grdPositiveHinge), "Positive Bending Hinge", 0, grdPositiveHinge.RowCount - 1, 1, True)
+        plotData(gphNegativeHinge, getHingeProperties(grdNegativeHinge), "Negative Bending Hinge", 0, grdNegativeHinge.RowCount - 1, 1, True)
+    End Sub
+
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         'handles copy from the positive bending DGV
         CopyFromDGV(grdPositiveHinge)
