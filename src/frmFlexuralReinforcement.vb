@@ -150,6 +150,7 @@ Public Class frmFlexuralReinforcement
             grdLongReinf.Refresh()
             panelFlexReinf.Invalidate()
         End If
+        addCircularReinfDialog.Dispose()
         addCircularReinfDialog = Nothing
     End Sub
 
@@ -183,6 +184,7 @@ Public Class frmFlexuralReinforcement
             grdLongReinf.Refresh()
             panelFlexReinf.Invalidate()
         End If
+        addLineReinfDialog.Dispose()
         addLineReinfDialog = Nothing
     End Sub
 
