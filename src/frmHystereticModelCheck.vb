@@ -86,8 +86,10 @@ Public Class frmHystereticModelCheck
             strRegion = 0
             If d > 0.0 And d >= _δpos_max Then
                 _δpos_max = d
+                _Rpos_max = Linterp_Standard_Binary_Search_R(SDOF.Properties.ResistanceCurve.Rd_kLM, _δpos_max)
             ElseIf d < 0.0 And d <= _δneg_max Then
                 _δneg_max = d
+                _Rneg_max = Linterp_Standard_Binary_Search_R(SDOF.Properties.ResistanceCurve.Rd_kLM, _δneg_max)
             Else
                 'error
             End If
@@ -119,7 +121,7 @@ Public Class frmHystereticModelCheck
                 strRegion = "1b"
                 Rd(0, 1) = _previousR + (d - _previousδ) * _unloadingstiffness
                 If d <> _δneg_zero Then
-                    _δneg_zero = d + Rd(0, 1) / _unloadingstiffness
+                    _δneg_zero = d - Rd(0, 1) / _unloadingstiffness
                 End If
             End If
             'region 2
@@ -321,6 +323,7 @@ Public Class frmHystereticModelCheck
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         strRegion = 0
+        yield = False
         _previousδ = 0.0
         _previousR = 0.0
         _δpos_max = _δy_pos
@@ -353,6 +356,7 @@ Public Class frmHystereticModelCheck
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
 
         strRegion = 0
+        yield = False
         _previousδ = 0.0
         _previousR = 0.0
         _δpos_max = _δy_pos
