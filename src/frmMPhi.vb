@@ -52,6 +52,7 @@ Public Class frmMPhi
         ' redisplays the current state.
         Me.UpdateSummaryInfo()
         Me.tabMain.SelectTab(Me.tabpageMaterialSummary)
+        frm.Dispose()
         frm = Nothing
     End Sub
 
@@ -84,6 +85,7 @@ Public Class frmMPhi
         End If
         Me.UpdateSummaryInfo()
         Me.tabMain.SelectTab(Me.tabpageMaterialSummary)
+        frm.Dispose()
         frm = Nothing
     End Sub
 
@@ -172,6 +174,7 @@ Public Class frmMPhi
         End If
         Me.UpdateSummaryInfo()
         Me.tabMain.SelectTab(Me.tabpageMaterialSummary)
+        frm.Dispose()
         frm = Nothing
     End Sub
 
