@@ -47,20 +47,21 @@ Public Class frmMPhiSettings
         ' box.
         Dim ret As Boolean = True
         Dim msg As String = ""
-        If Convert.ToDouble(txtEpsilon.Text) <= 0 Then
+        Dim dVal As Double, iVal As Integer
+        If Not Double.TryParse(txtEpsilon.Text, dVal) OrElse dVal <= 0 Then
             msg += "Epsilon must be greater than zero (0.001 recommended)." & vbCrLf
             ret = False
         End If
-        If Convert.ToInt32(txtMaxIter.Text) <= 0 Then
+        If Not Integer.TryParse(txtMaxIter.Text, iVal) OrElse iVal <= 0 Then
             msg += "Maximum number of iterations must be greater than zero (500 recommended)." & vbCrLf
             ret = False
         End If
         ' Compressive strain is taken as negative, so a zero or positive increment is rejected.
-        If Convert.ToDouble(txtStrainInc.Text) >= 0 Then
+        If Not Double.TryParse(txtStrainInc.Text, dVal) OrElse dVal >= 0 Then
             msg += "Compressive fibre strain increment must be less than zero (-0.00001 recommended)." & vbCrLf
             ret = False
         End If
-        If Convert.ToInt32(txtNoSlices.Text) <= 0 Then
+        If Not Integer.TryParse(txtNoSlices.Text, iVal) OrElse iVal <= 0 Then
             msg += "Number of horizontal slices must be greater than zero (50 recommended)." & vbCrLf
             ret = False
         End If
