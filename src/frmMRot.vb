@@ -245,7 +245,7 @@ Public Class frmMRot
                 I = FindMax(localHinge.MPhi_Positive, 2, 0, localHinge.MPhi_Positive.Count - 1, 1) - 1
                 While I >= 1
                     linearity = FindLinearLeastSquaresFit(localHinge.MPhi_Positive, I, ptsRegression, intercept, R2, 3, 2)
-                    If I > minPointsOnEI And R2 < minR2 And linearity / I < EI_Linearity Then
+                    If I > minPointsOnEI And R2 >= minR2 And linearity / I < EI_Linearity Then
                         EI_Linearity = linearity / I
                         ptPosHingeStart = I
                         EI = ptsRegression
@@ -277,7 +277,7 @@ Public Class frmMRot
                 I = FindMax(localHinge.MPhi_Negative, 2, 0, localHinge.MPhi_Negative.Count - 1, 1) - 1
                 While I >= 1
                     linearity = FindLinearLeastSquaresFit(localHinge.MPhi_Negative, I, ptsRegression, intercept, R2, 3, 2)
-                    If I > minPointsOnEI And R2 < minR2 And linearity / I < EI_Linearity Then
+                    If I > minPointsOnEI And R2 >= minR2 And linearity / I < EI_Linearity Then
                         EI_Linearity = linearity / I
                         ptPosHingeStart = I
                         EI = ptsRegression
