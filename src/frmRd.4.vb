@@ -45,6 +45,7 @@ Partial Public Class frmRd
         UpdateSummaryInfo()
         tabMain.SelectTab(tabpageMaterialSummary)
 
+        frm.Dispose()
         frm = Nothing
 
     End Sub
