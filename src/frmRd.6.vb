@@ -268,6 +268,7 @@ Partial Public Class frmRd
                 Dim sp1 As Integer
 
                 objHingeProp = objStructure.HingeArray.Item(tvwMRot.SelectedNode.Index())
+                objHingeProp.Lpl = objStructure.MPhi.PlasticHingeLength
 
                 If Me.gphMPhiMRot.GraphPane.FindNearestPoint(New PointF(e.X, e.Y), Me.gphMPhiMRot.GraphPane.CurveList.Item("Moment-Curvature"), nearestCurve, nearestPoint) Then
                     'returns the X,Y coordinates of the point clicked
@@ -480,6 +481,7 @@ Partial Public Class frmRd
 
             'find the point at which the structure has yielded using approximation of V-δ curve
             Dim myArray As arrLoadDeformation = myresistance
+            increment = 0
             For i As Integer = 0 To myArray.IncrementalResponse.Count - 1
                 If myArray.IncrementalResponse(i).d = 0 Then
                     increment = i
