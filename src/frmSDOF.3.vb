@@ -22,7 +22,12 @@ Partial Public Class frmSDOF
             End If
             plotData(gphRdkLM, objStructure.SDOF.HystereticLoop, "Hysteretic Loop", 0, 1, False, True)
 
-            tslblStatus.Text = "Analysis cancelled (duration " & ((ts.Minutes * 60 * 1000 + ts.Seconds * 1000 + ts.Milliseconds) / 1000).ToString("n2") & " seconds)"
+            tslblStatus.Text = "Analysis cancelled (duration " & (ts.TotalMilliseconds / 1000).ToString("n2") & " seconds)"
+
+            gphPI.Visible = False
+            Me.SplitContainer1.Visible = True
+        ElseIf e.Error IsNot Nothing Then
+            tslblStatus.Text = "Analysis failed: " & e.Error.Message
 
             gphPI.Visible = False
             Me.SplitContainer1.Visible = True
@@ -32,7 +37,7 @@ Partial Public Class frmSDOF
                 plotData(gphSDOF, objStructure.SDOF.SDOFOverlay, "Displacement overlay", 0, 1, False, Color.Black, 4, Drawing2D.DashStyle.Dash, False)
             End If
 
-            tslblStatus.Text = "Analysis successfully completed (duration " & ((ts.Minutes * 60 * 1000 + ts.Seconds * 1000 + ts.Milliseconds) / 1000).ToString("n2") & " seconds)"
+            tslblStatus.Text = "Analysis successfully completed (duration " & (ts.TotalMilliseconds / 1000).ToString("n2") & " seconds)"
             tsProgress.Value = tsProgress.Maximum
 
             gphPI.Visible = False
@@ -57,8 +62,8 @@ Partial Public Class frmSDOF
             End If
         End If
 
-        btnRunSDOF.Enabled = True
-        RunSDOFToolStripMenuItem.Enabled = True
+        btnRunSDOF.Enabled = Not My_SDOFBgWorker.IsBusy
+        RunSDOFToolStripMenuItem.Enabled = Not My_SDOFBgWorker.IsBusy
         btnStopSDOF.Enabled = False
         SDOFStopToolStripMenuItem.Enabled = False
 
@@ -217,10 +222,12 @@ ELimit2:
 
         'version check
         Dim Thread1 As New System.Threading.Thread(AddressOf BackgroundVersionChecker)
+        Thread1.IsBackground = True
         Thread1.Start()
 
         'increment program usage in the background
         Dim Thread2 As New System.Threading.Thread(AddressOf BackgroundUseageStats)
+        Thread2.IsBackground = True
         Thread2.Start()
 
     End Sub
