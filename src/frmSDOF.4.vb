@@ -21,19 +21,25 @@ Partial Public Class frmSDOF
             Dim filestream As Stream
             Dim binaryfmtr As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
             filestream = New FileStream(FilePath, FileMode.Create, FileAccess.Write, FileShare.None)
-            Me.Text = "RCBlast - " & objStructure.FileName.ToString
-            binaryfmtr.Serialize(filestream, objStructure)
-            filestream.Close()
+            Try
+                Me.Text = "RCBlast - " & objStructure.FileName.ToString
+                binaryfmtr.Serialize(filestream, objStructure)
+            Finally
+                filestream.Close()
+            End Try
         ElseIf SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             'Ok was pressed, so the file will be saved
             Dim filestream As Stream
             Dim bf As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
             filestream = New FileStream(SaveFileDialog1.FileName.ToString(), FileMode.Create, FileAccess.Write, FileShare.None)
+            Try
             FilePath = SaveFileDialog1.FileName.ToString
             objStructure.FileName = System.IO.Path.GetFileName(SaveFileDialog1.FileName.ToString)
             Me.Text = "RCBlast - " & objStructure.FileName.ToString
             bf.Serialize(filestream, objStructure)
-            filestream.Close()
+            Finally
+                filestream.Close()
+            End Try
         End If
 
         SaveFileDialog1.Dispose()
@@ -77,6 +83,7 @@ Partial Public Class frmSDOF
         Dim binaryformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
         Dim fileStream As Stream
         fileStream = New FileStream(filepath, FileMode.Open, FileAccess.Read, FileShare.None)
+        Try
         objStructure = binaryformatter.Deserialize(fileStream)
 
         'Sets the RCBlast form to display the file name
@@ -167,7 +174,9 @@ Partial Public Class frmSDOF
             End If
         End With
 
-        fileStream.Close()
+        Finally
+            fileStream.Close()
+        End Try
     End Sub
 
     'The sub takes the value in the text boxes and throws it into the form internally
