@@ -232,16 +232,11 @@ Partial Public Class frmSDOF
 
         ' Any failure while getting or reading the response shows the network error box instead.
         Try
-            Dim WebResponseObject As System.Net.HttpWebResponse = WebRequestObject.GetResponse()
-            Dim sr As New System.IO.StreamReader(WebResponseObject.GetResponseStream())
+            Using WebResponseObject As System.Net.HttpWebResponse = WebRequestObject.GetResponse()
+            Using sr As New System.IO.StreamReader(WebResponseObject.GetResponseStream())
             Dim newestversion As String = sr.ReadToEnd()
             Dim currentversion As String = My.Settings.Version
-            ' Dots are stripped before Val, so "2.1.0" becomes 210 and the two versions compare as
-            ' plain numbers.
-            Dim intCurrentVersion As Double = Val(currentversion.Replace(".", ""))
-            Dim intNewestVersion As Double = Val(newestversion.Replace(".", ""))
-
-            If intCurrentVersion >= intNewestVersion Then
+            If CompareVersionText(currentversion, newestversion) >= 0 Then
                 MessageBox.Show("Your version of RCBlast (v" & currentversion.ToString & ") is up to date with the latest version (v" & newestversion.ToString & ").", "RCBlast", MessageBoxButtons.OK, MessageBoxIcon.Information)
             Else
                 MessageBox.Show("A newer version of RCBlast is available. Please visit http://www.updates.example/ to download the latest version(v" & newestversion.ToString & ").", "RCBlast", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -251,11 +246,24 @@ Partial Public Class frmSDOF
             WebRequestObject = Nothing
             WebResponseObject.Close()
             WebRequestObject = Nothing
+            End Using
+            End Using
         Catch ex As Exception
             MessageBox.Show("Cannot check for the latest version of RCBlast." & vbNewLine & _
                             "Please check your network connection, or try again later.", "RCBlast", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
+
+    Private Function CompareVersionText(ByVal strA As String, ByVal strB As String) As Integer
+        Dim partsA() As String = strA.Trim().Split("."c)
+        Dim partsB() As String = strB.Trim().Split("."c)
+        For i As Integer = 0 To Math.Max(partsA.Length, partsB.Length) - 1
+            Dim dblA As Double = If(i < partsA.Length, Val(partsA(i)), 0)
+            Dim dblB As Double = If(i < partsB.Length, Val(partsB(i)), 0)
+            If dblA <> dblB Then Return If(dblA < dblB, -1, 1)
+        Next
+        Return 0
+    End Function
 
     Private Sub DonateToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DonateToolStripMenuItem.Click, tsDonate.Click
         'Pass the focus to the tsp
