@@ -299,9 +299,8 @@ Public Class frmXS
                     End If
                 Else
                     If chkCoreConfinement.Checked = False Then
-                        ' Without confinement this check only rejects negative values, so zero
-                        ' passes.
-                        If Val(txt1.Text) < 0 Or Val(txt2.Text) < 0 Then
+                        ' Without confinement this check rejects zero and negative values.
+                        If Val(txt1.Text) <= 0 Or Val(txt2.Text) <= 0 Then
                             strMsg = strMsg & "Unconfined width and depth must be greater than zero." & vbCrLf
                             dataIn = False
                         End If
