@@ -31,7 +31,7 @@ Module modBinarySearchInterpolator
             index_i_x = index_iguess - 1
             index_i_xplus1 = index_iguess
         Else
-            guess = BinarySearch(r, x, 0, 0, index_iguess)
+            guess = BinarySearch(r, x, i, 0, index_iguess)
             If guess >= 0 Then
                 'result is exact
                 'return exact
@@ -84,7 +84,7 @@ Module modBinarySearchInterpolator
             index_i_x = index_iguess - 1
             index_i_xplus1 = index_iguess
         Else
-            guess = BinarySearch(r, x, 0, 0, index_iguess)
+            guess = BinarySearch(r, x, i, 0, index_iguess)
             If guess >= 0 Then
                 'result is exact
                 'return exact
@@ -219,8 +219,8 @@ Module modBinarySearchInterpolator
         Dim guess As Integer
         While low <= high 'loop condition
             guess = 0.5 * (low + high) 'do a new guess
-            If value = r(guess)(0) Then Return guess
-            If value < r(guess)(0) Then high = guess - 1 Else low = guess + 1
+            If value = r(guess)(j) Then Return guess
+            If value < r(guess)(j) Then high = guess - 1 Else low = guess + 1
         End While
         Return -low
     End Function
@@ -229,8 +229,8 @@ Module modBinarySearchInterpolator
         Dim guess As Integer
         While low <= high 'loop condition
             guess = 0.5 * (low + high) 'do a new guess
-            If value = r(guess, 0) Then Return guess
-            If value < r(guess, 0) Then high = guess - 1 Else low = guess + 1
+            If value = r(guess, j) Then Return guess
+            If value < r(guess, j) Then high = guess - 1 Else low = guess + 1
         End While
         Return -low
     End Function
