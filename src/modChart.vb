@@ -529,7 +529,6 @@ Module modChart
 
         If bolCurveExists = False Then
 
-            MsgBox("does not exist")
             list = New ZedGraph.PointPairList
             list.add(x, y)
 
@@ -549,7 +548,7 @@ Module modChart
         ' Each call adds another text object, and labels from earlier calls stay on the pane. The
         ' label starts at the point and extends to the right, centred vertically on it.
         message = New ZedGraph.TextObj(label, x, y, ZedGraph.CoordType.AxisXYScale, ZedGraph.AlignH.Left, ZedGraph.AlignV.Center)
-        message.ZOrder = ZedGraph.ZOrder.H_BehindAll
+        message.ZOrder = ZedGraph.ZOrder.A_InFront
 
         ' Hide the border and the fill
         DirectCast(message.FontSpec.Border, ZedGraph.LineBase).IsVisible = False
