@@ -621,6 +621,7 @@ Partial Public Class frmRd
         ' cancelled.
         UpdateSummaryInfo()
         tabMain.SelectTab(tabpageMaterialSummary)
+        f.Dispose()
         f = Nothing
     End Sub
 
@@ -663,6 +664,7 @@ Partial Public Class frmRd
 
         UpdateSummaryInfo()
         tabMain.SelectTab(tabpageMaterialSummary)
+        f.Dispose()
         f = Nothing
     End Sub
 
