@@ -69,12 +69,16 @@ Partial Public Class frmSDOF
         ' fills the progress bar.
         If e.Cancelled Then
             tslblStatus.Text = "PI analysis cancelled " & _
-                "(duration " & (((TimeDifference.Minutes * 60 * 1000) + (TimeDifference.Seconds * 1000) + TimeDifference.Milliseconds) / 1000).ToString("n2") & " seconds)"
+                "(duration " & (TimeDifference.TotalMilliseconds / 1000).ToString("n2") & " seconds)"
+            gphPI.Visible = True
+            SplitContainer1.Visible = False
+        ElseIf e.Error IsNot Nothing Then
+            tslblStatus.Text = "PI analysis failed: " & e.Error.Message
             gphPI.Visible = True
             SplitContainer1.Visible = False
         Else
             tslblStatus.Text = "PI analysis successfully completed " & _
-                "(duration " & (((TimeDifference.Minutes * 60 * 1000) + (TimeDifference.Seconds * 1000) + TimeDifference.Milliseconds) / 1000).ToString("n2") & " seconds)"
+                "(duration " & (TimeDifference.TotalMilliseconds / 1000).ToString("n2") & " seconds)"
             tsProgress.Value = tsProgress.Maximum
             gphPI.Visible = True
             SplitContainer1.Visible = False

@@ -182,8 +182,8 @@ Partial Public Class frmSDOF
             End If
         End If
 
-        btnRunPI.Enabled = True
-        RunPIToolStripMenuItem.Enabled = True
+        btnRunPI.Enabled = Not My_PIBgWorker.IsBusy
+        RunPIToolStripMenuItem.Enabled = Not My_PIBgWorker.IsBusy
         btnStopPI.Enabled = False
         StopPIToolStripMenuItem.Enabled = False
 
@@ -293,18 +293,14 @@ Partial Public Class frmSDOF
         Dim request As HttpWebRequest = WebRequest.Create("http://www.producthome.example/download/version.txt")
 
         Try
-            Dim response As HttpWebResponse = request.GetResponse()
+            Using response As HttpWebResponse = request.GetResponse()
             Dim Data As Stream = response.GetResponseStream()
-            Dim reader As New StreamReader(Data)
+            Using reader As New StreamReader(Data)
             Dim responseFromServer As String = reader.ReadToEnd()
 
             Dim currentVersion As String = My.Settings.Version
-            ' Dots are removed and the digits compared as one number, e.g. "2.1.3" becomes 213.
-            ' The message appears only when the server's number is larger.
-            Dim c_Version As Double = Val(currentVersion.Replace(".", ""))
-            Dim n_Version As Double = Val(responseFromServer.Replace(".", ""))
-
-            If c_Version >= n_Version Then
+            ' The message appears only when the server's version is newer.
+            If CompareVersionText(currentVersion, responseFromServer) >= 0 Then
                 'do nothing
             Else
                 'Newer version avaliable
@@ -314,6 +310,8 @@ Partial Public Class frmSDOF
             response.Close()
 
             request = Nothing
+            End Using
+            End Using
 
         Catch ex As Exception
             'Do nothing
