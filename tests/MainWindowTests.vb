@@ -125,6 +125,10 @@ Public Class MainWindowTests
         Assert.InRange(CDbl(Ctl(Of Label)(f, "lblPosPr").Text), 1059 * 0.97, 1059 * 1.03)
         Assert.InRange(CDbl(Ctl(Of Label)(f, "lblPosIr").Text), 728 * 0.97, 728 * 1.03)
         Assert.Equal(31, Graph(f, "gphPr").CurveList("Applied Pressure").Points.Count)
+        ' Beyond the positive phase's range (Z = 50) the warning names that range, 0.1 to 80 m.
+        Enter(f, "txtStandoff", "100")
+        Assert.Equal("NA", Ctl(Of Label)(f, "lblZ").Text)
+        Assert.Equal("Range for this TNT charge weight should be between 0.1 m and 80.0 m.", f.objStructure.SDOF.Properties.ChargeStandoffBlastParameters.CalcBlastEffects(False).strWarnings)
         ' A custom time-history is drawn from its grid, a blank cell read as zero.
         Ctl(Of ComboBox)(f, "cboBlastPressureType").SelectedIndex = 2
         Dim grd As DataGridView = Ctl(Of DataGridView)(f, "grdCustomPr")
@@ -147,6 +151,12 @@ Public Class MainWindowTests
         Item(f, "ClearResultsToolStripMenuItem").PerformClick()
         Assert.Equal(0, f.objStructure.SDOF.Results.Count)
         Assert.Equal(0, Graph(f, "gphSDOF").CurveList.Count)
+        ' Stop leaves Run off until the stopped run has ended.
+        Item(f, "RunSDOFToolStripMenuItem").PerformClick()
+        Item(f, "SDOFStopToolStripMenuItem").PerformClick()
+        Assert.False(Item(f, "RunSDOFToolStripMenuItem").Enabled)
+        WaitFor(Function() Item(f, "RunSDOFToolStripMenuItem").Enabled)
+        Assert.True(Item(f, "RunSDOFToolStripMenuItem").Enabled)
     End Sub
 
     <Fact>
@@ -215,7 +225,9 @@ Public Class MainWindowTests
         Item(f, "RunPIToolStripMenuItem").PerformClick()
         Dim curves As List(Of clsPI_Curve) = f.objStructure.PI.PI_Results
         WaitFor(Function() curves(1).PI.Count > 0)
-        Run(f, "StopPIToolStripMenuItem", "My_PIBgWorker")
+        Item(f, "StopPIToolStripMenuItem").PerformClick()
+        Assert.False(Item(f, "RunPIToolStripMenuItem").Enabled)
+        WaitFor(Function() Item(f, "RunPIToolStripMenuItem").Enabled)
         Dim stopped As Integer = curves(1).PI.Count
         Assert.InRange(stopped, 1, 17)
         IO.File.Delete(path)

@@ -50,6 +50,14 @@ Public Class WorkbenchTests
         Dim w As frmCustomResistanceCurve = Workbench(MainWindow())
         AddHinge(w, 0) : AddHinge(w, 100) : AddHinge(w, 200)
         Assert.Equal({"0 kN", "100 kN", "200 kN"}, Nodes(w).Cast(Of TreeNode).Select(Function(n) n.Text).ToArray)
+        ' Edit opens the hinge with its points drawn on both graphs.
+        Ctl(Of TreeView)(w, "tvwMain").SelectedNode = Nodes(w)(1)
+        WhileOpen(Of frmAddEditHinge)(Sub() Item(w, "ToolStripMenuItem2").PerformClick(),
+            Sub(dlg)
+                Assert.Equal(Me.Pts(2, 1), Ys(Graph(dlg, "gphPositiveHinge").CurveList("Positive Bending Hinge")).Last)
+                Assert.Equal(3, Graph(dlg, "gphNegativeHinge").CurveList("Negative Bending Hinge").Points.Count)
+                Click(dlg, "Cancel_Button")
+            End Sub)
         Nodes(w)(0).Checked = True
         Nodes(w)(2).Checked = True
         Ctl(Of CheckBox)(w, "chkVariableAxialLoadHydraulicJack").Checked = True
