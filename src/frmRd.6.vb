@@ -402,66 +402,65 @@ Partial Public Class frmRd
     ''' <summary>
     ''' Runs only for hinges where checkHinge() is False. For each side, trial cut-off indices below
     ''' the peak-moment index are fitted on curvature (column 3) against moment (column 2). Among
-    ''' cut-offs above 10 with a fit value under 0.98, the one with the smallest slope divided by
-    ''' the index wins.
+    ''' cut-offs above 10 with an r² under 0.98, the one with the smallest squared error divided by
+    ''' the index wins, and its slope becomes EI.
     ''' </summary>
     Private Sub AutoGenerateHingeProperties()
-        Dim minSlope As Double
+        Dim minError As Double
+        Dim curLoopError As Double
         Dim curLoopSlope As Double
         Dim curLoopIntercept As Double
-        Dim curLoopFitParameter As Double
+        Dim minLoopIndex As Double
         Dim minLoopSlope As Double
-        Dim minLoopIntercept As Double
-        Dim minR2 As Double
+        Dim curLoopR2 As Double
         Dim x As Integer
         For Each hinge As clsHingeProperty In objStructure.HingeArray
             If hinge.checkHinge() = False Then
                 'positive curvature
-                minSlope = 10000000.0
+                minError = 10000000.0
+                minLoopIndex = 0
                 minLoopSlope = 0
-                minLoopIntercept = 0
                 For x = FindMax(hinge.MPhi_Positive, 2, 0, hinge.MPhi_Positive.Count - 1, 1) - 1 To 1 Step -1
-                    curLoopSlope = modLeastSquaresRegression.FindLinearLeastSquaresFit(hinge.MPhi_Positive, x, curLoopIntercept, curLoopFitParameter, minR2, 3, 2)
-                    If x > 10 And minR2 < 0.98 And curLoopSlope / x < minSlope Then
-                        minSlope = curLoopSlope / x
-                        ' minLoopSlope holds the chosen row index, not a slope.
-                        minLoopSlope = x
-                        minLoopIntercept = curLoopIntercept
+                    curLoopError = modLeastSquaresRegression.FindLinearLeastSquaresFit(hinge.MPhi_Positive, x, curLoopSlope, curLoopIntercept, curLoopR2, 3, 2)
+                    If x > 10 And curLoopR2 < 0.98 And curLoopError / x < minError Then
+                        minError = curLoopError / x
+                        minLoopIndex = x
+                        minLoopSlope = curLoopSlope
                     End If
                 Next
                 'output the result
-                hinge.EIPos = minLoopIntercept
+                hinge.EIPos = minLoopSlope
                 ' Row count from the chosen index to the end, e.g. 50 points with index 20 give 30
                 ' rows.
-                Dim PointOutofLoop As Integer = (hinge.MPhi_Positive.Count - minLoopSlope)
+                Dim PointOutofLoop As Integer = (hinge.MPhi_Positive.Count - minLoopIndex)
                 hinge.NPBH = PointOutofLoop
                 ReDim hinge.PositiveHinge(PointOutofLoop, 1)
-                For x = minLoopSlope To hinge.MPhi_Positive.Count - 1 Step 1
+                For x = minLoopIndex To hinge.MPhi_Positive.Count - 1 Step 1
                     ' Rotations are measured from the curvature at the chosen index, so the first
                     ' row is zero.
-                    hinge.PositiveHinge(x - minLoopSlope, 0) = (hinge.MPhi_Positive(x)(3) - hinge.MPhi_Positive(minLoopSlope)(3)) * hinge.Lpl
-                    hinge.PositiveHinge(x - minLoopSlope, 1) = hinge.MPhi_Positive(x)(2)
+                    hinge.PositiveHinge(x - minLoopIndex, 0) = (hinge.MPhi_Positive(x)(3) - hinge.MPhi_Positive(minLoopIndex)(3)) * hinge.Lpl
+                    hinge.PositiveHinge(x - minLoopIndex, 1) = hinge.MPhi_Positive(x)(2)
                 Next
                 'negative curvature
-                minSlope = 10000000.0
+                minError = 10000000.0
+                minLoopIndex = 0
                 minLoopSlope = 0
-                minLoopIntercept = 0
                 For x = FindMax(hinge.MPhi_Negative, 2, 0, hinge.MPhi_Negative.Count - 1, 1) - 1 To 1 Step -1
-                    curLoopSlope = modLeastSquaresRegression.FindLinearLeastSquaresFit(hinge.MPhi_Negative, x, curLoopIntercept, curLoopFitParameter, minR2, 3, 2)
-                    If x > 10 And minR2 < 0.98 And curLoopSlope / x < minSlope Then
-                        minSlope = curLoopSlope / x
-                        minLoopSlope = x
-                        minLoopIntercept = curLoopIntercept
+                    curLoopError = modLeastSquaresRegression.FindLinearLeastSquaresFit(hinge.MPhi_Negative, x, curLoopSlope, curLoopIntercept, curLoopR2, 3, 2)
+                    If x > 10 And curLoopR2 < 0.98 And curLoopError / x < minError Then
+                        minError = curLoopError / x
+                        minLoopIndex = x
+                        minLoopSlope = curLoopSlope
                     End If
                 Next
                 'output the result
-                hinge.EINeg = minLoopIntercept
-                PointOutofLoop = (hinge.MPhi_Negative.Count - minLoopSlope)
+                hinge.EINeg = minLoopSlope
+                PointOutofLoop = (hinge.MPhi_Negative.Count - minLoopIndex)
                 hinge.NNBH = PointOutofLoop
                 ReDim hinge.NegativeHinge(PointOutofLoop, 1)
-                For x = minLoopSlope To hinge.MPhi_Negative.Count - 1 Step 1
-                    hinge.NegativeHinge(x - minLoopSlope, 0) = (hinge.MPhi_Negative(x)(3) - hinge.MPhi_Negative(minLoopSlope)(3)) * hinge.Lpl
-                    hinge.NegativeHinge(x - minLoopSlope, 1) = hinge.MPhi_Negative(x)(2)
+                For x = minLoopIndex To hinge.MPhi_Negative.Count - 1 Step 1
+                    hinge.NegativeHinge(x - minLoopIndex, 0) = (hinge.MPhi_Negative(x)(3) - hinge.MPhi_Negative(minLoopIndex)(3)) * hinge.Lpl
+                    hinge.NegativeHinge(x - minLoopIndex, 1) = hinge.MPhi_Negative(x)(2)
                 Next
             End If
         Next
