@@ -57,7 +57,7 @@ Partial Class frmFF
         Me.Label7 = New System.Windows.Forms.Label()
         Me.txtkrot = New System.Windows.Forms.TextBox()
         Me.Label8 = New System.Windows.Forms.Label()
-        Me.chkSameHingeProperties = New System.Windows.Forms.CheckBox()
+        Me.chkDifferentHingeProperties = New System.Windows.Forms.CheckBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.txtL = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -298,7 +298,7 @@ Partial Class frmFF
         Me.GroupBox1.Controls.Add(Me.txtEIPos)
         Me.GroupBox1.Controls.Add(Me.Label8)
         Me.GroupBox1.Controls.Add(Me.Label4)
-        Me.GroupBox1.Controls.Add(Me.chkSameHingeProperties)
+        Me.GroupBox1.Controls.Add(Me.chkDifferentHingeProperties)
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.txtL)
         Me.GroupBox1.Controls.Add(Me.Label1)
@@ -337,15 +337,15 @@ Partial Class frmFF
         Me.Label8.Text = "krot:="
         Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         '
-        'chkSameHingeProperties
+        'chkDifferentHingeProperties
         '
-        Me.chkSameHingeProperties.AutoSize = True
-        Me.chkSameHingeProperties.Location = New System.Drawing.Point(19, 65)
-        Me.chkSameHingeProperties.Name = "chkSameHingeProperties"
-        Me.chkSameHingeProperties.Size = New System.Drawing.Size(267, 17)
-        Me.chkSameHingeProperties.TabIndex = 3
-        Me.chkSameHingeProperties.Text = "Consider different inbound and rebound properties?"
-        Me.chkSameHingeProperties.UseVisualStyleBackColor = True
+        Me.chkDifferentHingeProperties.AutoSize = True
+        Me.chkDifferentHingeProperties.Location = New System.Drawing.Point(19, 65)
+        Me.chkDifferentHingeProperties.Name = "chkDifferentHingeProperties"
+        Me.chkDifferentHingeProperties.Size = New System.Drawing.Size(267, 17)
+        Me.chkDifferentHingeProperties.TabIndex = 3
+        Me.chkDifferentHingeProperties.Text = "Consider different inbound and rebound properties?"
+        Me.chkDifferentHingeProperties.UseVisualStyleBackColor = True
         '
         'Label2
         '
@@ -481,7 +481,7 @@ Partial Class frmFF
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents txtkrot As System.Windows.Forms.TextBox
     Friend WithEvents Label8 As System.Windows.Forms.Label
-    Friend WithEvents chkSameHingeProperties As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDifferentHingeProperties As System.Windows.Forms.CheckBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents txtL As System.Windows.Forms.TextBox
     Friend WithEvents Label1 As System.Windows.Forms.Label

@@ -122,7 +122,7 @@ Public Class frmFF
         ' An unchecked box means one hinge serves both directions: the negative hinge table, its
         ' point count and its EI are all taken from the positive grid and txtEIPos, and the
         ' negative grid is ignored.
-        If Not Me.chkSameHingeProperties.Checked Then
+        If Not Me.chkDifferentHingeProperties.Checked Then
 
             'assign the data for the Negative Bending Hinge to the analysis object
             chartData = getHingeProperties(Me.grdPositiveHinge)

@@ -32,7 +32,7 @@ Partial Class frmSS
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
         Me.lblTitle = New System.Windows.Forms.Label()
         Me.GroupBox1 = New System.Windows.Forms.GroupBox()
-        Me.chkSameHingeProperties = New System.Windows.Forms.CheckBox()
+        Me.chkDifferentHingeProperties = New System.Windows.Forms.CheckBox()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.txtL = New System.Windows.Forms.TextBox()
         Me.Label1 = New System.Windows.Forms.Label()
@@ -111,7 +111,7 @@ Partial Class frmSS
         '
         'GroupBox1
         '
-        Me.GroupBox1.Controls.Add(Me.chkSameHingeProperties)
+        Me.GroupBox1.Controls.Add(Me.chkDifferentHingeProperties)
         Me.GroupBox1.Controls.Add(Me.Label2)
         Me.GroupBox1.Controls.Add(Me.txtL)
         Me.GroupBox1.Controls.Add(Me.Label1)
@@ -122,15 +122,15 @@ Partial Class frmSS
         Me.GroupBox1.TabStop = False
         Me.GroupBox1.Text = "Member Properties"
         '
-        'chkSameHingeProperties
+        'chkDifferentHingeProperties
         '
-        Me.chkSameHingeProperties.AutoSize = True
-        Me.chkSameHingeProperties.Location = New System.Drawing.Point(26, 42)
-        Me.chkSameHingeProperties.Name = "chkSameHingeProperties"
-        Me.chkSameHingeProperties.Size = New System.Drawing.Size(267, 17)
-        Me.chkSameHingeProperties.TabIndex = 3
-        Me.chkSameHingeProperties.Text = "Consider different inbound and rebound properties?"
-        Me.chkSameHingeProperties.UseVisualStyleBackColor = True
+        Me.chkDifferentHingeProperties.AutoSize = True
+        Me.chkDifferentHingeProperties.Location = New System.Drawing.Point(26, 42)
+        Me.chkDifferentHingeProperties.Name = "chkDifferentHingeProperties"
+        Me.chkDifferentHingeProperties.Size = New System.Drawing.Size(267, 17)
+        Me.chkDifferentHingeProperties.TabIndex = 3
+        Me.chkDifferentHingeProperties.Text = "Consider different inbound and rebound properties?"
+        Me.chkDifferentHingeProperties.UseVisualStyleBackColor = True
         '
         'Label2
         '
@@ -525,7 +525,7 @@ Partial Class frmSS
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents txtEIrebound As System.Windows.Forms.TextBox
     Friend WithEvents Label6 As System.Windows.Forms.Label
-    Friend WithEvents chkSameHingeProperties As System.Windows.Forms.CheckBox
+    Friend WithEvents chkDifferentHingeProperties As System.Windows.Forms.CheckBox
     Friend WithEvents ctxReboundHinge As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem

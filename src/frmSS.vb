@@ -9,7 +9,7 @@ Public Class frmSS
         ' Checked means separate rebound inputs are shown. Unchecked hides them, and Analyze then
         ' reuses the inbound grid and EI for rebound. Load repeats the CheckedChanged logic so the
         ' first view matches the checkbox.
-        If chkSameHingeProperties.Checked Then
+        If chkDifferentHingeProperties.Checked Then
             grdReboundHinge.Visible = True
             gphReboundResponse.Visible = True
             txtEIrebound.Visible = True
@@ -44,7 +44,7 @@ Public Class frmSS
 
         ' Unchecked means identical hinges, so the rebound values are copied from the inbound
         ' inputs.
-        If Not chkSameHingeProperties.Checked Then
+        If Not chkDifferentHingeProperties.Checked Then
             hinge = getHingeProperties(grdInboundHinge)
             SSAnalysis.MidspanReboundHinge = hinge
             SSAnalysis.MidspanReboundHingePoints = grdInboundHinge.RowCount - 1
@@ -84,8 +84,8 @@ Public Class frmSS
         plotData(gphRd, data, SSAnalysis.AnalysisResults.Count, 0, "Resistance", "kLM", 0, 1, 2)
     End Sub
 
-    Private Sub lblRebound_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkSameHingeProperties.CheckedChanged
-        If chkSameHingeProperties.Checked Then
+    Private Sub chkDifferentHingeProperties_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles chkDifferentHingeProperties.CheckedChanged
+        If chkDifferentHingeProperties.Checked Then
             grdReboundHinge.Visible = True
             gphReboundResponse.Visible = True
             txtEIrebound.Visible = True
