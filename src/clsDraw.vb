@@ -27,8 +27,6 @@
         Dim scale As Double
         Dim myY As Double
         Dim myX As Double
-        Dim myDx As Double
-        Dim myDy As Double
 
         ' Rectangular sections fill 60% of the limiting panel dimension, leaving a margin around
         ' them.
@@ -45,17 +43,7 @@
         myGraphics.DrawLine(Pen, 0, CSng(y0), panel.Width, CSng(y0))
         myGraphics.DrawLine(Pen, CSng(x0), 0, CSng(x0), panel.Height)
 
-        ' Axis labels sit just inside the right end of the x axis and at the top of the y axis,
-        ' offset by 1.1 times the text size.
-        Using axisFont As New System.Drawing.Font("System", 15), axisBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
-            myDx = myGraphics.MeasureString("x", axisFont).Width
-            myDy = myGraphics.MeasureString("x", axisFont).Height
-            myGraphics.DrawString("x", axisFont, axisBrush, x0 * 2 - myDx * 1.1, y0 - myDy * 1.1)
-
-            myDx = myGraphics.MeasureString("y", axisFont).Width
-            myDy = myGraphics.MeasureString("y", axisFont).Height
-            myGraphics.DrawString("y", axisFont, axisBrush, x0 - myDx * 1.1, myDy * -0.25)
-        End Using
+        Call DrawAxisLabels(myGraphics, x0, y0)
         '#############################################################################
         '##########                       DRAW CROSS SECTION                ##########
         '#############################################################################
@@ -168,8 +156,6 @@
         Dim scale As Double
         Dim myY As Double
         Dim myX As Double
-        Dim myDx As Double
-        Dim myDy As Double
 
         Const maxper As Double = 0.6
         Dim x0 As Double = panel.Width / 2
@@ -183,15 +169,7 @@
         myGraphics.DrawLine(Pen, 0, CSng(y0), panel.Width, CSng(y0))
         myGraphics.DrawLine(Pen, CSng(x0), 0, CSng(x0), panel.Height)
 
-        Using axisFont As New System.Drawing.Font("System", 15), axisBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
-            myDx = myGraphics.MeasureString("x", axisFont).Width
-            myDy = myGraphics.MeasureString("x", axisFont).Height
-            myGraphics.DrawString("x", axisFont, axisBrush, x0 * 2 - myDx * 1.1, y0 - myDy * 1.1)
-
-            myDx = myGraphics.MeasureString("y", axisFont).Width
-            myDy = myGraphics.MeasureString("y", axisFont).Height
-            myGraphics.DrawString("y", axisFont, axisBrush, x0 - myDx * 1.1, myDy * -0.25)
-        End Using
+        Call DrawAxisLabels(myGraphics, x0, y0)
 
         If XS.SectionType = 1 Then 'this is a circular section
             If XS.CircularXS.UnconfinedDiameter > XS.CircularXS.ConfinedDiameter Then
@@ -254,8 +232,6 @@
         Dim scale As Double
         Dim myY As Double
         Dim myX As Double
-        Dim myDx As Double
-        Dim myDy As Double
 
         Const maxper As Double = 0.6
         Dim x0 As Double = panel.Width / 2
@@ -269,15 +245,7 @@
         myGraphics.DrawLine(Pen, 0, CSng(y0), panel.Width, CSng(y0))
         myGraphics.DrawLine(Pen, CSng(x0), 0, CSng(x0), panel.Height)
 
-        Using axisFont As New System.Drawing.Font("System", 15), axisBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
-            myDx = myGraphics.MeasureString("x", axisFont).Width
-            myDy = myGraphics.MeasureString("x", axisFont).Height
-            myGraphics.DrawString("x", axisFont, axisBrush, x0 * 2 - myDx * 1.1, y0 - myDy * 1.1)
-
-            myDx = myGraphics.MeasureString("y", axisFont).Width
-            myDy = myGraphics.MeasureString("y", axisFont).Height
-            myGraphics.DrawString("y", axisFont, axisBrush, x0 - myDx * 1.1, myDy * -0.25)
-        End Using
+        Call DrawAxisLabels(myGraphics, x0, y0)
         '#############################################################################
         '##########                       DRAW CROSS SECTION                ##########
         '#############################################################################
@@ -334,6 +302,24 @@
     ''' index 1 its thickness (drawn as height), and index 2 its width. Strips are centred on the
     ''' vertical axis.
     ''' </summary>
+    ''' <summary>
+    ''' Labels the reference axes: "x" just inside the right end of the x axis and "y" at the top
+    ''' of the y axis, each offset by 1.1 times its text size.
+    ''' </summary>
+    Private Sub DrawAxisLabels(ByRef myGraphics As System.Drawing.Graphics, ByVal x0 As Double, ByVal y0 As Double)
+        Dim myDx As Double
+        Dim myDy As Double
+        Using axisFont As New System.Drawing.Font("System", 15), axisBrush As New System.Drawing.SolidBrush(System.Drawing.Color.Black)
+            myDx = myGraphics.MeasureString("x", axisFont).Width
+            myDy = myGraphics.MeasureString("x", axisFont).Height
+            myGraphics.DrawString("x", axisFont, axisBrush, x0 * 2 - myDx * 1.1, y0 - myDy * 1.1)
+
+            myDx = myGraphics.MeasureString("y", axisFont).Width
+            myDy = myGraphics.MeasureString("y", axisFont).Height
+            myGraphics.DrawString("y", axisFont, axisBrush, x0 - myDx * 1.1, myDy * -0.25)
+        End Using
+    End Sub
+
     Private Sub DrawEBFRP(ByRef myGraphics As System.Drawing.Graphics, ByRef EBFRP As ArrayList, ByVal scale As Double, ByVal x0 As Double, ByVal y0 As Double)
         Dim rebarRec As Rectangle
         Dim i As Double() = New Double(2) {}
