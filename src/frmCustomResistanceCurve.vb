@@ -321,6 +321,7 @@ Public Class frmCustomResistanceCurve
 
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            formatter.Binder = New clsSavedFileBinder
             Dim fileSerialization As Stream = New FileStream(OpenFileDialog1.FileName.ToString(), FileMode.Open, FileAccess.Read, FileShare.None)
             objStructure = DirectCast(formatter.Deserialize(fileSerialization), clsStructuralAnalysis)
             fileSerialization.Close()

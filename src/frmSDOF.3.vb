@@ -138,6 +138,7 @@ ELimit:
             'sdof analysis is being worked on
             Dim savedFile As clsStructuralAnalysis = New clsStructuralAnalysis
             Dim formatter As BinaryFormatter = New BinaryFormatter()
+            formatter.Binder = New clsSavedFileBinder
             Dim stream As Stream = New FileStream(FilePath, FileMode.Open, FileAccess.Read, FileShare.None)
             savedFile = CType(formatter.Deserialize(stream), clsStructuralAnalysis)
             stream.Close()

@@ -81,6 +81,7 @@ Partial Public Class frmSDOF
         ClearInputsForNewAnalysis()
 
         Dim binaryformatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+        binaryformatter.Binder = New clsSavedFileBinder
         Dim fileStream As Stream
         fileStream = New FileStream(filepath, FileMode.Open, FileAccess.Read, FileShare.None)
         Try
