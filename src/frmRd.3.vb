@@ -392,14 +392,15 @@ Partial Public Class frmRd
     End Sub
 
     ''' <summary>
-    ''' DialogResult is Abort whenever any dirty flag is set, and Cancel otherwise.
+    ''' DialogResult is Abort whenever any dirty flag is set, and otherwise Cancel unless the last
+    ''' step set it to OK.
     ''' </summary>
     Private Sub Form_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If objStructure.MPhiIsDirty Or objStructure.MRotIsDirty Or objStructure.RdIsDirty Then
             Me.DialogResult = Windows.Forms.DialogResult.Abort
             Me.Dispose()
         Else
-            Me.DialogResult = Windows.Forms.DialogResult.Cancel
+            If Me.DialogResult <> Windows.Forms.DialogResult.OK Then Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Dispose()
         End If
     End Sub

@@ -199,6 +199,7 @@ Public Class ResistanceModuleTests
         s.LoadType = 2 : s.AnalysisType = 2
         s.MPhi.MaxAxialLoad = -400000 : s.MPhi.NumAxialLoadIncrements = 1
         Dim shown As New List(Of Boolean)
+        Dim result As DialogResult
         WhileOpen(Of frmRd)(Sub() Item(f, "ToolStripButton1").PerformClick(),
             Sub(w)
                 Click(w, "OK_Button")
@@ -208,8 +209,10 @@ Public Class ResistanceModuleTests
                 Click(w, "OK_Button")
                 shown.Add(Ctl(Of Panel)(w, "panelRd").Visible)
                 Click(w, "OK_Button")
+                result = w.DialogResult
             End Sub)
         Assert.Equal({True}, shown)
+        Assert.Equal(DialogResult.OK, result)
         Dim rf As List(Of arrLoadDeformation) = s.BuiltInResistanceFunctions
         Assert.Equal(New String() {"Variable Axial Load - Hydraulic Jack", "0.0 kN", "-400.0 kN"}, rf.Select(Function(r) r.keyP).ToArray())
         ' Uniform load on a simple span: inbound W = 8·My/L at first yield.
