@@ -210,9 +210,9 @@ Public Module modMisc
         FindMin = 0
         For j2 = startrow To endrow Step step_size
             If j2 = startrow Then
-
+                FindMin = j2
             Else
-                If r(j2 - 1)(j) >= r(j2)(j) Then
+                If r(FindMin)(j) >= r(j2)(j) Then
                     FindMin = j2
                 End If
             End If
