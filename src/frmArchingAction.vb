@@ -235,8 +235,8 @@ Public Class frmArchingAction
         ' must be nonzero or the sine divides by zero.
         Dim Δ As Double = (Δld + 0.5 * (Δps * 1000.0)) / Math.Sin(θend)
         Dim ΔL As Double = (0.5 * t - Δ) * Math.Tan(θend)
-        ' L is in metres. Example: t=250, Δ=25, θend=0.01 gives ΔL≈2.25 mm, and L=5.5 gives
-        ' εb≈2·2.25/5500≈0.00082.
+        ' ΔL is the shortening at mid-depth, t/2−Δ from the bearing zone. L is in metres. Example:
+        ' t=250, Δ=25, θend=0.01 gives ΔL≈1.0 mm, and L=5.5 gives εb≈2·1.0/5500≈0.00036.
         Dim εb As Double = 2.0 * ΔL / (L * 1000.0)
 
         For i = 0 To Results.GetUpperBound(0)
